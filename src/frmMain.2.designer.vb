@@ -1,0 +1,51 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents picChart As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdOptions As System.Windows.Forms.Button
+    Friend WithEvents cmdTuning As System.Windows.Forms.Button
+    Friend WithEvents cmdSave As System.Windows.Forms.Button
+    Friend WithEvents lstFavorites As System.Windows.Forms.ListBox
+    Friend WithEvents picDelete As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdClear As System.Windows.Forms.Button
+    Friend WithEvents cmdUp As System.Windows.Forms.Button
+    Friend WithEvents cmdDown As System.Windows.Forms.Button
+    Friend WithEvents cmdNoBar As System.Windows.Forms.Button
+    Friend WithEvents SStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents tlChord As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tlNotes As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToCurrentToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpenToFavoritesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As ToolStripSeparator
+    Friend WithEvents SaveFavoritesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EditToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CopyCurrentToFavoritesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CopySelectedToCurrentToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As ToolStripSeparator
+    Friend WithEvents TuningPreferencesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OptionsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UsingIxneNoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CheckForUpdatesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents CopyImageToCliToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As ToolStripSeparator
+    Friend WithEvents lblCurrentTuning As Label
+    Friend WithEvents ChordDefinitionEditorToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents cmdDecorate As Button
+    Friend WithEvents picCL3 As PictureBox
+    Friend WithEvents picCL2 As PictureBox
+    Friend WithEvents picCL1 As PictureBox
+    Friend WithEvents picCS3 As PictureBox
+    Friend WithEvents picCS2 As PictureBox
+    Friend WithEvents picCS1 As PictureBox
+    Friend WithEvents picSL3 As PictureBox
+    Friend WithEvents picSL2 As PictureBox
+    Friend WithEvents picSL1 As PictureBox
+    Friend WithEvents picSS3 As PictureBox
+End Class
