@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMain
     Inherits System.Windows.Forms.Form
 
@@ -802,5 +803,70 @@ Partial Class frmMain
         Me.PerformLayout()
 
     End Sub
-
+    Friend WithEvents picChart As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdOptions As System.Windows.Forms.Button
+    Friend WithEvents cmdTuning As System.Windows.Forms.Button
+    Friend WithEvents cmdSave As System.Windows.Forms.Button
+    Friend WithEvents lstFavorites As System.Windows.Forms.ListBox
+    Friend WithEvents picDelete As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdClear As System.Windows.Forms.Button
+    Friend WithEvents cmdUp As System.Windows.Forms.Button
+    Friend WithEvents cmdDown As System.Windows.Forms.Button
+    Friend WithEvents cmdNoBar As System.Windows.Forms.Button
+    Friend WithEvents SStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents tlChord As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tlNotes As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToCurrentToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpenToFavoritesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As ToolStripSeparator
+    Friend WithEvents SaveFavoritesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EditToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CopyCurrentToFavoritesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CopySelectedToCurrentToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As ToolStripSeparator
+    Friend WithEvents TuningPreferencesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OptionsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UsingIxneNoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CheckForUpdatesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents CopyImageToCliToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As ToolStripSeparator
+    Friend WithEvents lblCurrentTuning As Label
+    Friend WithEvents ChordDefinitionEditorToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents cmdDecorate As Button
+    Friend WithEvents picCL3 As PictureBox
+    Friend WithEvents picCL2 As PictureBox
+    Friend WithEvents picCL1 As PictureBox
+    Friend WithEvents picCS3 As PictureBox
+    Friend WithEvents picCS2 As PictureBox
+    Friend WithEvents picCS1 As PictureBox
+    Friend WithEvents picSL3 As PictureBox
+    Friend WithEvents picSL2 As PictureBox
+    Friend WithEvents picSL1 As PictureBox
+    Friend WithEvents picSS3 As PictureBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label11 As Label
+    Friend WithEvents cmdDrag As Button
+    Friend WithEvents picSS2 As PictureBox
+    Friend WithEvents picSS1 As PictureBox
+    Friend WithEvents picDL3 As PictureBox
+    Friend WithEvents picDL2 As PictureBox
+    Friend WithEvents picDL1 As PictureBox
+    Friend WithEvents picDS3 As PictureBox
+    Friend WithEvents picDS2 As PictureBox
+    Friend WithEvents picDS1 As PictureBox
+    Friend WithEvents picStL3 As PictureBox
+    Friend WithEvents picStL2 As PictureBox
+    Friend WithEvents picStL1 As PictureBox
+    Friend WithEvents picStS3 As PictureBox
+    Friend WithEvents picStS2 As PictureBox
+    Friend WithEvents picStS1 As PictureBox
+    Friend WithEvents picFreeText As PictureBox
+    Friend WithEvents picMuteX As PictureBox
 End Class

@@ -11,6 +11,31 @@ Partial Public Class frmMain
 
     Public CurrentChord As Chord
 
+    Private CurrDecorationName As String 'Name of the type of decoration currently selected
+
+    Private CurrDecorationColor As System.Drawing.Color 'Current decoration color
+
+    Private CurrentWidth As Integer
+    Private MinWidth As Integer
+    Private MaxWidth As Integer
+
+    Friend Declare Function MoveWindow Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal X As Int32, ByVal Y As Int32, ByVal nWidth As Int32, ByVal nHeight As Int32, ByVal bRepaint As Boolean) As Boolean
+
+    Friend WithEvents cmdColor As System.Windows.Forms.Button
+    Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
+    Friend WithEvents lblRootNote As System.Windows.Forms.Label
+
+    ''' <summary>
+    ''' The favourites. Slot 0 is unused, so the favourite at lstFavorites index n is SavedChord(n + 1).
+    ''' </summary>
+    Public SavedChord() As Chord
+    Public OptionsChord As Chord 'The copy of CurrentChord that frmOptions previews and changes
+    ''' <summary>
+    ''' The user's shorthand chord names, each followed by vbCrLf, for ChordAnalyzer.ChordNameLoad.
+    ''' Empty text keeps the default names.
+    ''' </summary>
+    Public ChordDefinition As String = ""
+
 
     ' ************************************************************************************************
     '   Module To Draw The Decorations
@@ -385,5 +410,406 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    ' ************************************************************************************************
+    '   Start Up
+    ' ************************************************************************************************
+    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The window opens with the toolbox hidden, at the designer's minimum width.
+        MinWidth = Me.MinimumSize.Width
+        MaxWidth = Me.MaximumSize.Width
+        CurrentWidth = MinWidth
+        ReadChordDefinitions()
+        CurrentChord = New Chord
+        ChordFromSettings(False)
+        CurrentChord.SessionCalcChord = My.Settings.CalculateChord
+        CurrentChord.SessionShowNotes = My.Settings.ShowNotes
+        ReDim SavedChord(0)
+        SetDecoration(Me.picCL1)
+        cmdTuning.Text = My.Settings.TuningName & " Tuning: " & Trim(Replace(My.Settings.CurrentTuning, ",", " "))
+        lblCurrentTuning.Text = "Chord Tuning in use: " & Trim(Replace(CurrentChord.GetTuningString, ",", " "))
+        ResizePage()
+        ShowChord(Me.picChart, CurrentChord)
+    End Sub
+
+    ''' <summary>
+    ''' Sets CurrentChord up from the saved options. KeepMarks reconfigures it and keeps its marks
+    ''' and barres; otherwise it is cleared.
+    ''' </summary>
+    Private Sub ChordFromSettings(ByVal KeepMarks As Boolean)
+        Dim sName, fName As String
+        ' StringCt and FretCt hold combo indexes: 0 is four strings and five frets.
+        If My.Settings.Sharps = 0 Then sName = "#" Else sName = "+"
+        If My.Settings.Flats = 0 Then fName = "b" Else fName = "-"
+        If KeepMarks Then
+            CurrentChord.Reconfigure(My.Settings.SelectSharp, sName, fName, My.Settings.StringCt + 4, My.Settings.CurrentTuning, My.Settings.DiagramType = 0, My.Settings.FretCt + 5)
+        Else
+            CurrentChord.SetupAndClear(My.Settings.SelectSharp, sName, fName, My.Settings.StringCt + 4, My.Settings.CurrentTuning, My.Settings.DiagramType = 0, My.Settings.FretCt + 5)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Reads the shorthand names that frmChordDef saved, one a line. WriteLine may end a line with
+    ''' LF alone, so each line is given vbCrLf here.
+    ''' </summary>
+    Public Sub ReadChordDefinitions()
+        Dim FileName As String = Application.LocalUserAppDataPath & "\ChordDict.dat"
+        ChordDefinition = ""
+        If IO.File.Exists(FileName) Then
+            For Each DefinitionLine As String In IO.File.ReadAllLines(FileName)
+                ChordDefinition = ChordDefinition & DefinitionLine & vbCrLf
+            Next
+        End If
+    End Sub
+
+    Public Function NumberToRoman(ByVal Number As Integer) As String
+        Dim Values() As Integer = {1000, 900, 500, 400, 100, 90, 50, 40, 10, 9, 5, 4, 1}
+        Dim Numerals() As String = {"M", "CM", "D", "CD", "C", "XC", "L", "XL", "X", "IX", "V", "IV", "I"}
+        Dim Roman As String = ""
+        For i As Integer = 0 To Values.Length - 1
+            Do While Number >= Values(i)
+                Roman = Roman & Numerals(i)
+                Number = Number - Values(i)
+            Loop
+        Next
+        Return Roman
+    End Function
+
+    ' ************************************************************************************************
+    '   Draw The Diagram
+    ' ************************************************************************************************
+    ''' <summary>
+    ''' (Re)creates picChart's image at picChart's current size. ShowChord draws on it.
+    ''' </summary>
+    Private Sub ResizePage()
+        Dim OldImage As Image = picChart.Image
+        picChart.Image = New Bitmap(picChart.Width, picChart.Height, Imaging.PixelFormat.Format24bppRgb)
+        If OldImage IsNot Nothing Then OldImage.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Draws ThisChord into PicBox.Image with the saved options, on the grid frmOptions.ShowChord
+    ''' uses for its preview: the same fixed fractions of the picture size.
+    ''' </summary>
+    Public Sub ShowChord(ByRef PicBox As PictureBox, ByRef ThisChord As Chord)
+
+        Dim tStyle As StringFormat
+        Dim rightaligned As StringFormat
+        Dim w As Integer = PicBox.Size.Width
+        Dim h As Integer = PicBox.Size.Height
+        Dim b As Integer = CInt(w * 0.19318181818181818)
+        Dim r As Integer = CInt(w * 0.875)
+        Dim t As Integer = CInt(h * 0.20408163265306122)
+        Dim bo As Integer = CInt(h * 0.81632653061224492)
+        Dim fs As Integer
+        Dim nut As Integer
+        Dim nut2 As Integer
+        Dim H1 As Integer
+        Dim spc As Integer
+        Dim spc4 As Integer
+        Dim rootcolor As Integer
+        Dim FreeTextY As Long
+        Dim NumberSize As Integer
+        Dim BarreLeft As Integer
+        Dim BarreRight As Integer
+
+        Dim codebrush As SolidBrush = New SolidBrush(My.Settings.RootColor)
+        Dim g As Graphics = Graphics.FromImage(PicBox.Image)
+
+        g.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
+        g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+
+        Select Case My.Settings.FontSmooting
+            Case 0 : g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
+            Case 1 : g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
+            Case 2 : g.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
+            Case 3 : g.TextRenderingHint = Drawing.Text.TextRenderingHint.SingleBitPerPixel
+            Case 4 : g.TextRenderingHint = Drawing.Text.TextRenderingHint.SingleBitPerPixelGridFit
+        End Select
+
+        spc = Fix((r - b) / (ThisChord.Strings - 1))
+        r = b + (spc * (ThisChord.Strings - 1))
+        H1 = Fix((bo - t) / (ThisChord.Frets))
+        bo = t + (H1 * (ThisChord.Frets))
+
+        fs = Int(H1 * 0.7)
+        nut = Int(H1 * 0.6)
+        NumberSize = Int(H1 * 0.4)
+        Dim CName As Font = New Font(My.Settings.ChordFont.Name, fs, FontStyle.Bold)
+        Dim Fname As Font = New Font(My.Settings.ChordFont.Name, nut, FontStyle.Regular)
+        Dim Nfont As Font = New Font(My.Settings.ChordFont.Name, NumberSize, FontStyle.Regular)
+
+        Dim B1 As SolidBrush = New SolidBrush(Color.Black)
+        tStyle = New StringFormat
+        rightaligned = New System.Drawing.StringFormat
+        tStyle.Alignment = StringAlignment.Center
+        rightaligned.Alignment = StringAlignment.Far
+
+        g.Clear(Color.White)
+        For FB As Long = b To r Step spc
+            g.DrawLine(System.Drawing.Pens.Black, FB, t, FB, bo)
+        Next
+        For HB As Long = t To bo Step H1
+            g.DrawLine(Pens.Black, b, HB, r, HB)
+        Next
+        'ReDraw the Nut
+        g.DrawLine(Pens.Black, b, t + 1, r, t + 1)
+        ' The calculated name is written back onto the chord; a manual name is shown as it is.
+        If ThisChord.SessionCalcChord Then ThisChord.UserChordName = ThisChord.GetName()
+        Select Case My.Settings.ChordAlignment
+            Case 0 : g.DrawString(ThisChord.UserChordName, CName, B1, 0, 0)
+            Case 1 : g.DrawString(ThisChord.UserChordName, CName, B1, PicBox.Width / 2, 0, tStyle)
+            Case 2 : g.DrawString(ThisChord.UserChordName, CName, B1, CInt(PicBox.Width), 0, rightaligned)
+        End Select
+
+        ' Index 2 is "No Fret Numbers".
+        If My.Settings.FretLegend <> 2 Then
+            If My.Settings.RomanNumerals = True Then
+                g.DrawString(NumberToRoman(ThisChord.TopFret), Nfont, B1, b - spc / 3.5, t + H1 / 2 - Nfont.Height / 2, rightaligned)
+            Else
+                g.DrawString(ThisChord.TopFret, Fname, B1, b - spc / 3.5, t + H1 / 2 - Fname.Height / 2, rightaligned)
+            End If
+        End If
+
+        nut = t + H1
+        nut2 = bo - H1
+        Dim FretCt As Integer = ThisChord.TopFret
+        If My.Settings.FretLegend = 1 Then
+            For l As Long = nut To nut2 Step H1
+                FretCt = FretCt + 1
+                If My.Settings.RomanNumerals = True Then
+                    g.DrawString(NumberToRoman(FretCt), Nfont, B1, b - spc / 3.5, l + H1 / 2 - Nfont.Height / 2, rightaligned)
+                Else
+                    g.DrawString(FretCt, Fname, B1, b - spc / 3.5, l + H1 / 2 - Fname.Height / 2, rightaligned)
+                End If
+            Next
+        End If
+
+        ' Root strings keep their stack colour while the root colour is black, and FreeText always
+        ' keeps its own.
+        Dim KeepColor As Boolean = (codebrush.Color = Color.Black)
+
+        For c As Long = 1 To ThisChord.Strings
+            For d As Long = 1 To ThisChord.Frets
+                If ThisChord.GetFret(c, d) Then
+                    rootcolor = t + (H1 * d) - H1 / 2
+                    spc4 = b + (spc * (c - 1))
+                    Dim FingerText As String
+                    Dim FingerColor As String
+                    Dim Rootstring As Boolean = ThisChord.IsRootString(c)
+                    For i = 1 To ThisChord.GetStackDepth(CInt(c), CInt(d))
+                        FingerColor = ThisChord.GetStackName(CInt(c), CInt(d), i)
+                        FingerText = ThisChord.GetStackText(CInt(c), CInt(d), i)
+                        If (FingerText = "") Then FingerText = ThisChord.CalculateNote(c, d)
+                        If Rootstring And Not (KeepColor Or (FingerColor = "FreeText")) Then
+                            DrawDecoration(g, codebrush.Color, spc4, rootcolor, H1, FingerColor, FingerText)
+                        Else
+                            DrawDecoration(g, ThisChord.GetStackColor(CInt(c), CInt(d), i), spc4, rootcolor, H1, FingerColor, FingerText)
+                        End If
+                    Next
+                End If
+            Next
+        Next
+
+        'Place the Barres
+        Dim blackpen As New Pen(Color.Black)
+        blackpen.Width = 2
+        For BarreNo As Integer = 1 To 2
+            If (BarreNo = 1 And ThisChord.HasBarre1) Or (BarreNo = 2 And ThisChord.HasBarre2) Then
+                rootcolor = t + (H1 * ThisChord.BarreFret(BarreNo)) - H1 / 2
+                BarreLeft = b + (spc * (ThisChord.BarreLeft(BarreNo) - 1))
+                BarreRight = b + (spc * (ThisChord.BarreRight(BarreNo) - 1))
+                Dim curvepoints(2) As Point
+                curvepoints(0) = New Point(BarreLeft, rootcolor)
+                curvepoints(1) = New Point(CInt(BarreLeft + (BarreRight - BarreLeft) / 2), CInt(rootcolor - H1 / 4))
+                curvepoints(2) = New Point(BarreRight, rootcolor)
+                Select Case My.Settings.BarreStyle
+                    Case 0 : g.DrawCurve(blackpen, curvepoints, 1)
+                    Case 1 : g.DrawLine(blackpen, BarreLeft, rootcolor, BarreRight, rootcolor)
+                End Select
+            End If
+        Next
+
+        FreeTextY = 0
+        For nc As Long = b To r Step spc
+            FreeTextY = FreeTextY + 1
+            If ThisChord.IsRootString(FreeTextY) Then
+                g.DrawString(ThisChord.NutText(FreeTextY), Fname, codebrush, nc, t - Fname.Height * 0.9, tStyle)
+            Else
+                g.DrawString(ThisChord.NutText(FreeTextY), Fname, B1, nc, t - Fname.Height * 0.9, tStyle)
+            End If
+            If (ThisChord.SessionShowNotes = True) Then
+                g.DrawString(ThisChord.StringNote(FreeTextY), Fname, B1, nc, bo, tStyle)
+            Else
+                g.DrawString(ThisChord(FreeTextY), Fname, B1, nc, bo, tStyle)
+            End If
+        Next
+        g.Dispose()
+
+        ' Setting the image again repaints the box.
+        PicBox.Image = PicBox.Image
+        If PicBox Is Me.picChart Then SetCurrentStatus()
+
+    End Sub
+
+    ''' <summary>
+    ''' Draws ThisChord GraphicWidth pixels wide, in picChart's proportions, and puts it on the
+    ''' clipboard (FileName "Clipboard") or saves it in the format of the file's extension.
+    ''' </summary>
+    Public Sub SaveGraphic(ByVal ThisChord As Chord, ByVal FileName As String, ByVal GraphicWidth As Integer)
+        Dim PicBox As New PictureBox
+        PicBox.Size = New Size(GraphicWidth, CInt(GraphicWidth * picChart.Height / picChart.Width))
+        PicBox.Image = New Bitmap(PicBox.Width, PicBox.Height, Imaging.PixelFormat.Format24bppRgb)
+        ShowChord(PicBox, ThisChord)
+        If FileName = "Clipboard" Then
+            Clipboard.SetImage(PicBox.Image)
+        Else
+            ' Written through a FileStream, which reads the path as the other files' paths are read.
+            Dim SaveFile As IO.FileStream = IO.File.Create(FileName)
+            Select Case LCase(IO.Path.GetExtension(FileName))
+                Case ".bmp" : PicBox.Image.Save(SaveFile, Imaging.ImageFormat.Bmp)
+                Case ".jpg" : PicBox.Image.Save(SaveFile, Imaging.ImageFormat.Jpeg)
+                Case Else : PicBox.Image.Save(SaveFile, Imaging.ImageFormat.Png)
+            End Select
+            SaveFile.Close()
+        End If
+        PicBox.Image.Dispose()
+        PicBox.Dispose()
+    End Sub
+
+#Region " Menu Control "
+
+    Private Sub CheckForUpdatesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForUpdatesToolStripMenuItem.Click
+        frmUpdate.ShowDialog(Me)
+    End Sub
+
+    Private Sub CopyImageToCliToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyImageToCliToolStripMenuItem.Click
+        SaveGraphic(CurrentChord, "Clipboard", My.Settings.ClipWidth)
+    End Sub
+
+    Private Sub UsingIxneNoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UsingIxneNoToolStripMenuItem.Click
+        Try
+            Process.Start("IxneNoUserGuide.htm")
+        Catch ex As Exception
+            MsgBox("Unable to open the IxneNo User Guide. The file IxneNoUserGuide.htm cannot be opened, or is corrupt", MsgBoxStyle.Exclamation, "Unable to open Help File")
+        End Try
+    End Sub
+
+    Private Sub ChordDefinitionEditorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChordDefinitionEditorToolStripMenuItem.Click
+        frmChordDef.ShowDialog(Me)
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
+        frmAboutFree.ShowDialog(Me)
+    End Sub
+
+#End Region
+
+
+    '--------------------------Toolbox and Resizing ----------------------------------
+
+    Private Sub cmdDecorate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDecorate.Click
+
+        ' The toolbox state is read from the button caption, so both caption strings must match
+        ' those set below or the toggle stops working.
+        If cmdDecorate.Text = "Show Toolbox" Then
+            ' Root notes are shown only when the root colour is not black.
+            If My.Settings.RootColor <> Color.Black Then lblRootNote.Visible = True Else lblRootNote.Visible = False 'Show root notes
+            ' Set CurrentWidth before moving the window, since the resize handlers snap the width
+            ' back to CurrentWidth.
+            CurrentWidth = MaxWidth
+            MoveWindow(Me.Handle, Me.Left, Me.Top, CurrentWidth, Me.Height, True)
+            cmdDecorate.Text = "Hide Toolbox"
+
+
+        Else
+            CurrentWidth = MinWidth
+            MoveWindow(Me.Handle, Me.Left, Me.Top, CurrentWidth, Me.Height, True)
+            cmdDecorate.Text = "Show Toolbox"
+            ' Hiding the toolbox resets the decoration to picCL1 in black.
+            SetDecoration(Me.picCL1)
+            cmdColor.BackColor = Color.Black
+            CurrDecorationColor = Color.Black
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Makes the box's decoration current: its name less "pic" is the code DrawDecoration looks for,
+    ''' and its colour is the one cmdColor_Click stored for it, black where none is stored.
+    ''' </summary>
+    Private Sub SetDecoration(ByVal DecorationBox As PictureBox)
+        Dim SavedColor As String
+        CurrDecorationName = Mid(DecorationBox.Name, 4)
+        For Each BoxControl As Control In Me.Controls
+            If TypeOf BoxControl Is PictureBox And Not (BoxControl Is picChart Or BoxControl Is picDelete) Then
+                CType(BoxControl, PictureBox).BorderStyle = BorderStyle.None
+            End If
+        Next
+        DecorationBox.BorderStyle = BorderStyle.FixedSingle
+        SavedColor = GetSetting("PririTro", "Decorations", CurrDecorationName, "")
+        If SavedColor = "" Then CurrDecorationColor = Color.Black Else CurrDecorationColor = Color.FromArgb(CInt(Val("&H" & SavedColor)))
+        cmdColor.BackColor = CurrDecorationColor
+    End Sub
+
+    Private Sub SelectBox(ByVal sender As PictureBox, ByVal e As System.EventArgs) Handles picCL3.Click, picCL2.Click, picCL1.Click, _
+    picCS3.Click, picCS2.Click, picCS1.Click, _
+    picSL3.Click, picSL2.Click, picSL1.Click, _
+    picSS3.Click
+
+        SetDecoration(sender)
+
+    End Sub
+
+    Private Sub cmdColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ColorDialog1.ShowDialog()
+        cmdColor.BackColor = ColorDialog1.Color
+        CurrDecorationColor = ColorDialog1.Color
+        ' Stored per decoration as ARGB hex, e.g. opaque red gives "FFFF0000". Cancelling the
+        ' dialog leaves its last colour, which is still applied and saved.
+        SaveSetting("PririTro", "Decorations", CurrDecorationName, Hex(CurrDecorationColor.ToArgb))
+    End Sub
+
+    Private Sub frmMain_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' After a drag, restore the width and redraw the chart for the new size.
+        Me.Width = CurrentWidth
+        ResizePage()
+        ShowChord(Me.picChart, CurrentChord)
+    End Sub
+
+
+    Private Sub frmMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Holds the width at CurrentWidth so the user can change only the height; width changes
+        ' only through the toolbox toggle.
+        Me.Width = CurrentWidth
+    End Sub
+
+    Private Sub cmdDrag_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' With a favourite selected, it goes to the editor; with none selected (index -1), the
+        ' current chord goes to favourites.
+        If lstFavorites.SelectedIndex >= 0 Then SendToEditor() Else SendToFavorites()
+    End Sub
+
+    Private Sub SendToFavorites()
+        Dim NewChord As New Chord
+        NewChord.Import(CurrentChord.Export)
+        ReDim Preserve SavedChord(UBound(SavedChord) + 1)
+        SavedChord(UBound(SavedChord)) = NewChord
+        lstFavorites.Items.Add(NewChord.UserChordName)
+        cmdSave.Enabled = True
+        SaveFavoritesToolStripMenuItem.Enabled = True
+    End Sub
+
+    Private Sub SendToEditor()
+        CurrentChord.Import(SavedChord(lstFavorites.SelectedIndex + 1).Export)
+        ShowChord(Me.picChart, CurrentChord)
+    End Sub
+
+    Private Sub CopyCurrentToFavoritesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyCurrentToFavoritesToolStripMenuItem.Click
+        SendToFavorites()
+    End Sub
+
+    Private Sub CopySelectedToCurrentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopySelectedToCurrentToolStripMenuItem.Click
+        SendToEditor()
+    End Sub
 
 End Class
