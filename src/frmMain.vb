@@ -19,8 +19,6 @@ Partial Public Class frmMain
     Private MinWidth As Integer
     Private MaxWidth As Integer
 
-    Friend Declare Function MoveWindow Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal X As Int32, ByVal Y As Int32, ByVal nWidth As Int32, ByVal nHeight As Int32, ByVal bRepaint As Boolean) As Boolean
-
     Friend WithEvents cmdColor As System.Windows.Forms.Button
     Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
     Friend WithEvents lblRootNote As System.Windows.Forms.Label
@@ -418,6 +416,7 @@ Partial Public Class frmMain
         MinWidth = Me.MinimumSize.Width
         MaxWidth = Me.MaximumSize.Width
         CurrentWidth = MinWidth
+        Me.Width = CurrentWidth
         ReadChordDefinitions()
         CurrentChord = New Chord
         ChordFromSettings(False)
@@ -494,17 +493,10 @@ Partial Public Class frmMain
 
         Dim tStyle As StringFormat
         Dim rightaligned As StringFormat
-        Dim w As Integer = PicBox.Size.Width
-        Dim h As Integer = PicBox.Size.Height
-        Dim b As Integer = CInt(w * 0.19318181818181818)
-        Dim r As Integer = CInt(w * 0.875)
-        Dim t As Integer = CInt(h * 0.20408163265306122)
-        Dim bo As Integer = CInt(h * 0.81632653061224492)
+        Dim b, r, t, bo, spc, H1 As Integer
         Dim fs As Integer
         Dim nut As Integer
         Dim nut2 As Integer
-        Dim H1 As Integer
-        Dim spc As Integer
         Dim spc4 As Integer
         Dim rootcolor As Integer
         Dim FreeTextY As Long
@@ -526,10 +518,7 @@ Partial Public Class frmMain
             Case 4 : g.TextRenderingHint = Drawing.Text.TextRenderingHint.SingleBitPerPixelGridFit
         End Select
 
-        spc = Fix((r - b) / (ThisChord.Strings - 1))
-        r = b + (spc * (ThisChord.Strings - 1))
-        H1 = Fix((bo - t) / (ThisChord.Frets))
-        bo = t + (H1 * (ThisChord.Frets))
+        ChartGrid(PicBox.Size, ThisChord, b, r, t, bo, spc, H1)
 
         fs = Int(H1 * 0.7)
         nut = Int(H1 * 0.6)
@@ -676,6 +665,80 @@ Partial Public Class frmMain
         PicBox.Dispose()
     End Sub
 
+    ''' <summary>
+    ''' The diagram's grid on a picture of PicSize: first and last string b and r, string spacing
+    ''' spc, top line t, fret height H1 and last fret line bo.
+    ''' </summary>
+    Private Sub ChartGrid(ByVal PicSize As Size, ByVal ThisChord As Chord, ByRef b As Integer, ByRef r As Integer, ByRef t As Integer, ByRef bo As Integer, ByRef spc As Integer, ByRef H1 As Integer)
+        b = CInt(PicSize.Width * 0.19318181818181818)
+        r = CInt(PicSize.Width * 0.875)
+        t = CInt(PicSize.Height * 0.20408163265306122)
+        bo = CInt(PicSize.Height * 0.81632653061224492)
+        ' Spacing is truncated and r and bo are pulled back onto the grid, so the lines drawn
+        ' Step by Step end exactly on the last string and fret line.
+        spc = Fix((r - b) / (ThisChord.Strings - 1))
+        r = b + (spc * (ThisChord.Strings - 1))
+        H1 = Fix((bo - t) / (ThisChord.Frets))
+        bo = t + (H1 * (ThisChord.Frets))
+    End Sub
+
+    ' ************************************************************************************************
+    '   Edit The Diagram
+    ' ************************************************************************************************
+    ''' <summary>
+    ''' Above the grid is the name, below it the string texts. On the grid the left button marks
+    ''' or unmarks the nearest string at the fret clicked (fret 0 just above the top line) with the
+    ''' current decoration; the right button puts a barre from that string to the last.
+    ''' </summary>
+    Private Sub picChart_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picChart.MouseDown
+        Dim b, r, t, bo, spc, H1 As Integer
+        Dim StringNo, FretNo As Integer
+        Dim DecorationText As String = ""
+
+        ChartGrid(picChart.Size, CurrentChord, b, r, t, bo, spc, H1)
+        If e.Y < t - H1 / 2 Then
+            frmUserName.ShowDialog(Me)
+        ElseIf e.Y >= bo Then
+            frmUserNotes.ShowDialog(Me)
+        Else
+            StringNo = CInt((e.X - b) / spc) + 1
+            If StringNo < 1 Then StringNo = 1
+            If StringNo > CurrentChord.Strings Then StringNo = CurrentChord.Strings
+            If e.Y < t Then FretNo = 0 Else FretNo = (e.Y - t) \ H1 + 1
+            If e.Button = MouseButtons.Left Then
+                ' An empty text leaves the note's name shown.
+                If CurrDecorationName = "FreeText" Then DecorationText = InputBox("Text to show at this position:", "Free Text")
+                CurrentChord.Fret(StringNo, FretNo, CurrDecorationName, CurrDecorationColor, DecorationText)
+            ElseIf e.Button = MouseButtons.Right And FretNo >= 1 Then
+                CurrentChord.AddBarre(FretNo, StringNo, CurrentChord.Strings)
+            End If
+            CopyCurrentToFavoritesToolStripMenuItem.Enabled = (CurrentChord.GetAllNotes <> "")
+        End If
+        ShowChord(Me.picChart, CurrentChord)
+    End Sub
+
+    Private Sub cmdUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUp.Click
+        If CurrentChord.TopFret > 1 Then CurrentChord.TopFret = CurrentChord.TopFret - 1
+        ShowChord(Me.picChart, CurrentChord)
+    End Sub
+
+    Private Sub cmdDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDown.Click
+        CurrentChord.TopFret = CurrentChord.TopFret + 1
+        ShowChord(Me.picChart, CurrentChord)
+    End Sub
+
+    Private Sub cmdNoBar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNoBar.Click
+        CurrentChord.ClearBarre()
+        ShowChord(Me.picChart, CurrentChord)
+    End Sub
+
+    Private Sub cmdClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClear.Click
+        ChordFromSettings(False)
+        CurrentChord.SessionCalcChord = My.Settings.CalculateChord
+        CurrentChord.SessionShowNotes = My.Settings.ShowNotes
+        ShowChord(Me.picChart, CurrentChord)
+    End Sub
+
 #Region " Menu Control "
 
     Private Sub CheckForUpdatesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForUpdatesToolStripMenuItem.Click
@@ -754,13 +817,18 @@ Partial Public Class frmMain
     Private Sub SelectBox(ByVal sender As PictureBox, ByVal e As System.EventArgs) Handles picCL3.Click, picCL2.Click, picCL1.Click, _
     picCS3.Click, picCS2.Click, picCS1.Click, _
     picSL3.Click, picSL2.Click, picSL1.Click, _
-    picSS3.Click
+    picSS3.Click, picSS2.Click, picSS1.Click, _
+    picDL3.Click, picDL2.Click, picDL1.Click, _
+    picDS3.Click, picDS2.Click, picDS1.Click, _
+    picStL3.Click, picStL2.Click, picStL1.Click, _
+    picStS3.Click, picStS2.Click, picStS1.Click, _
+    picFreeText.Click, picMuteX.Click
 
         SetDecoration(sender)
 
     End Sub
 
-    Private Sub cmdColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdColor.Click
         ColorDialog1.ShowDialog()
         cmdColor.BackColor = ColorDialog1.Color
         CurrDecorationColor = ColorDialog1.Color
@@ -769,7 +837,7 @@ Partial Public Class frmMain
         SaveSetting("PririTro", "Decorations", CurrDecorationName, Hex(CurrDecorationColor.ToArgb))
     End Sub
 
-    Private Sub frmMain_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmMain_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
         ' After a drag, restore the width and redraw the chart for the new size.
         Me.Width = CurrentWidth
         ResizePage()
@@ -777,7 +845,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub frmMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Holds the width at CurrentWidth so the user can change only the height; width changes
         ' only through the toolbox toggle.
         Me.Width = CurrentWidth
