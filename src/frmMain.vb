@@ -660,8 +660,9 @@ Partial Public Class frmMain
                 Case Else : PicBox.Image.Save(SaveFile, Imaging.ImageFormat.Png)
             End Select
             SaveFile.Close()
+            ' The clipboard keeps the image itself, so only a saved one is disposed.
+            PicBox.Image.Dispose()
         End If
-        PicBox.Image.Dispose()
         PicBox.Dispose()
     End Sub
 
@@ -737,6 +738,59 @@ Partial Public Class frmMain
         CurrentChord.SessionCalcChord = My.Settings.CalculateChord
         CurrentChord.SessionShowNotes = My.Settings.ShowNotes
         ShowChord(Me.picChart, CurrentChord)
+    End Sub
+
+    ' ************************************************************************************************
+    '   Favourites And Files
+    ' ************************************************************************************************
+    Private Sub lstFavorites_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstFavorites.SelectedIndexChanged
+        picDelete.Visible = (lstFavorites.SelectedIndex >= 0)
+        CopySelectedToCurrentToolStripMenuItem.Enabled = (lstFavorites.SelectedIndex >= 0)
+    End Sub
+
+    Private Sub picDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picDelete.Click
+        If My.Settings.DoNotShowConfirm OrElse dlgDelete.ShowDialog(Me) = DialogResult.Yes Then
+            ' From the end, so the indexes still to be read do not move. List index i is
+            ' SavedChord(i + 1).
+            For i As Integer = lstFavorites.Items.Count - 1 To 0 Step -1
+                If lstFavorites.GetSelected(i) Then
+                    For j As Integer = i + 1 To UBound(SavedChord) - 1
+                        SavedChord(j) = SavedChord(j + 1)
+                    Next
+                    ReDim Preserve SavedChord(UBound(SavedChord) - 1)
+                    lstFavorites.Items.RemoveAt(i)
+                End If
+            Next
+            If lstFavorites.Items.Count = 0 Then
+                cmdSave.Enabled = False
+                SaveFavoritesToolStripMenuItem.Enabled = False
+            End If
+        End If
+    End Sub
+
+    Private Sub OpenToCurrentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToCurrentToolStripMenuItem.Click
+        OpenFileDialog1.Filter = "IxneNo Chord Files (*.qc3)|*.qc3"
+        OpenFileDialog1.Multiselect = False
+        If OpenFileDialog1.ShowDialog(Me) = DialogResult.OK Then
+            CurrentChord.Import(IO.File.ReadAllText(OpenFileDialog1.FileName))
+            ShowChord(Me.picChart, CurrentChord)
+        End If
+    End Sub
+
+    Private Sub OpenToFavoritesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToFavoritesToolStripMenuItem.Click
+        OpenFileDialog1.Filter = "IxneNo Chord Files (*.qc3)|*.qc3"
+        OpenFileDialog1.Multiselect = True
+        If OpenFileDialog1.ShowDialog(Me) = DialogResult.OK Then
+            For Each FileName As String In OpenFileDialog1.FileNames
+                Dim NewChord As New Chord
+                NewChord.Import(IO.File.ReadAllText(FileName))
+                AddFavorite(NewChord)
+            Next
+        End If
+    End Sub
+
+    Private Sub SaveFavorites_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveFavoritesToolStripMenuItem.Click, cmdSave.Click
+        frmSave.ShowDialog(Me)
     End Sub
 
 #Region " Menu Control "
@@ -851,7 +905,7 @@ Partial Public Class frmMain
         Me.Width = CurrentWidth
     End Sub
 
-    Private Sub cmdDrag_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDrag_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDrag.Click
         ' With a favourite selected, it goes to the editor; with none selected (index -1), the
         ' current chord goes to favourites.
         If lstFavorites.SelectedIndex >= 0 Then SendToEditor() Else SendToFavorites()
@@ -860,6 +914,10 @@ Partial Public Class frmMain
     Private Sub SendToFavorites()
         Dim NewChord As New Chord
         NewChord.Import(CurrentChord.Export)
+        AddFavorite(NewChord)
+    End Sub
+
+    Private Sub AddFavorite(ByVal NewChord As Chord)
         ReDim Preserve SavedChord(UBound(SavedChord) + 1)
         SavedChord(UBound(SavedChord)) = NewChord
         lstFavorites.Items.Add(NewChord.UserChordName)

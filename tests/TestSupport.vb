@@ -65,4 +65,18 @@ Module TestSupport
         Ticker.Start()
     End Sub
 
+    ''' <summary>
+    ''' Answers the next file dialog: types FileNames into its name box and presses Open.
+    ''' </summary>
+    Sub AnswerFileDialog(ByVal FileNames As String)
+        AnswerNextDialog(Sub(Dialog)
+                             For Each Box As Control In Dialog.Controls
+                                 If TypeOf Box Is ComboBox AndAlso CType(Box, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then Box.Text = FileNames
+                             Next
+                             For Each Box As Control In Dialog.Controls
+                                 If TypeOf Box Is Button AndAlso Box.Text = "Open" Then CType(Box, Button).PerformClick()
+                             Next
+                         End Sub)
+    End Sub
+
 End Module
