@@ -424,8 +424,7 @@ Partial Public Class frmMain
         CurrentChord.SessionShowNotes = My.Settings.ShowNotes
         ReDim SavedChord(0)
         SetDecoration(Me.picCL1)
-        cmdTuning.Text = My.Settings.TuningName & " Tuning: " & Trim(Replace(My.Settings.CurrentTuning, ",", " "))
-        lblCurrentTuning.Text = "Chord Tuning in use: " & Trim(Replace(CurrentChord.GetTuningString, ",", " "))
+        ShowTuning()
         ResizePage()
         ShowChord(Me.picChart, CurrentChord)
     End Sub
@@ -791,6 +790,35 @@ Partial Public Class frmMain
 
     Private Sub SaveFavorites_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveFavoritesToolStripMenuItem.Click, cmdSave.Click
         frmSave.ShowDialog(Me)
+    End Sub
+
+    ' ************************************************************************************************
+    '   Settings Dialogs
+    ' ************************************************************************************************
+    Private Sub Options_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOptions.Click, OptionsToolStripMenuItem.Click
+        OptionsChord = New Chord
+        OptionsChord.Import(CurrentChord.Export)
+        frmOptions.ShowDialog(Me)
+        ChordFromSettings(True)
+        CurrentChord.SessionCalcChord = My.Settings.CalculateChord
+        CurrentChord.SessionShowNotes = My.Settings.ShowNotes
+        ShowChord(Me.picChart, CurrentChord)
+    End Sub
+
+    Private Sub Tuning_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTuning.Click, TuningPreferencesToolStripMenuItem.Click
+        frmTuning.ShowDialog(Me)
+        ChordFromSettings(True)
+        ShowTuning()
+        ShowChord(Me.picChart, CurrentChord)
+    End Sub
+
+    Private Sub ShowTuning()
+        cmdTuning.Text = My.Settings.TuningName & " Tuning: " & Trim(Replace(My.Settings.CurrentTuning, ",", " "))
+        lblCurrentTuning.Text = "Chord Tuning in use: " & Trim(Replace(CurrentChord.GetTuningString, ",", " "))
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        Me.Close()
     End Sub
 
 #Region " Menu Control "

@@ -60,7 +60,9 @@ Public Class frmOptions
     End Sub
 
     Private Sub frmOptions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' PersistantBMP is created in Load, so this assumes Load has run.
+        ' PersistantBMP is created in Load, so this assumes Load has run. The preview lets go of
+        ' it first: a picture box whose image is disposed fails when the form opens again.
+        picChart.Image = Nothing
         PersistantBMP.Dispose()
     End Sub
 

@@ -212,7 +212,7 @@ Public Class frmTuning
             LoadSavedTuning()
         Else
             If lstTuning.SelectedItems.Count >= 1 Then
-                MatchingTuning = lstTuning.SelectedItems.Item(0).Index + 1
+                MatchingTuning = lstTuning.SelectedItems.Item(0).Tag
                 DecodeCurrentTuning(myTunings(MatchingTuning).Tuning, myTunings(MatchingTuning).Name)
             End If
         End If
@@ -248,6 +248,8 @@ Public Class frmTuning
             MyListViewItems(ArraySize) = New ListViewItem(myTunings(ArraySize).Name)
             MyListViewItems(ArraySize).SubItems.Add(Replace(myTunings(ArraySize).Tuning, ",", " "))
             MyListViewItems(ArraySize).SubItems.Add(Application.LocalUserAppDataPath & "\" & myFile)
+            ' The list is sorted, so each item keeps its own index into myTunings.
+            MyListViewItems(ArraySize).Tag = ArraySize
             lstTuning.Items.Add(MyListViewItems(ArraySize))
             ' Dir() with no argument continues the enumeration started above and returns "" once
             ' the files are exhausted.

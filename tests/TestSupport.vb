@@ -9,12 +9,18 @@ Imports System.Reflection
 Module TestSupport
 
     Function FreshMainForm() As PririTro.frmMain
-        PririTro.My.Settings.Reset()
+        StopWaiting()
+        For Each Setting As Configuration.SettingsProperty In PririTro.My.Settings.Properties
+            PririTro.My.Settings(Setting.Name) = ComponentModel.TypeDescriptor.GetConverter(Setting.PropertyType).ConvertFromInvariantString(CStr(Setting.DefaultValue))
+        Next
         Try
             DeleteSetting("PririTro")
         Catch ex As ArgumentException
             ' No decoration colour stored yet.
         End Try
+        For Each Saved As String In IO.Directory.GetFiles(Application.LocalUserAppDataPath)
+            IO.File.Delete(Saved)
+        Next
         PririTro.My.Forms.frmMain = Nothing
         Dim Main As PririTro.frmMain = PririTro.My.Forms.frmMain
         Main.Show()
@@ -47,22 +53,54 @@ Module TestSupport
     End Sub
 
     ''' <summary>
-    ''' Runs Answer on the next modal window the program opens: a timer ticks inside its loop.
+    ''' The answers still waiting for their window; a new test drops them.
     ''' </summary>
+    Private Waiting As New List(Of EventHandler)
+
+    Sub StopWaiting()
+        For Each Handler As EventHandler In Waiting
+            RemoveHandler Application.Idle, Handler
+        Next
+        Waiting.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' Calls Act with the next modal window the program opens that Matches, the one opened last,
+    ''' once its loop waits for the user.
+    ''' </summary>
+    Sub WhenDialogOpens(ByVal Matches As Func(Of Form, Boolean), ByVal Act As Action(Of Form))
+        Dim Handler As EventHandler = Nothing
+        Handler = Sub()
+                      Dim Dialog As Form = Nothing
+                      For Each OpenForm As Form In Application.OpenForms
+                          If OpenForm.Modal AndAlso OpenForm.Visible AndAlso Matches(OpenForm) Then Dialog = OpenForm
+                      Next
+                      If Dialog Is Nothing Then Return
+                      RemoveHandler Application.Idle, Handler
+                      Waiting.Remove(Handler)
+                      Act(Dialog)
+                  End Sub
+        Waiting.Add(Handler)
+        AddHandler Application.Idle, Handler
+    End Sub
+
     Sub AnswerNextDialog(ByVal Answer As Action(Of Form))
-        Dim Ticker As New Timer
-        Ticker.Interval = 50
-        AddHandler Ticker.Tick, Sub()
-                                    For Each Dialog As Form In Application.OpenForms
-                                        If Dialog.Modal AndAlso Dialog.Visible Then
-                                            Ticker.Stop()
-                                            Ticker.Dispose()
-                                            Answer(Dialog)
-                                            Exit For
-                                        End If
-                                    Next
-                                End Sub
-        Ticker.Start()
+        WhenDialogOpens(Function(Dialog) True, Answer)
+    End Sub
+
+    Function FindButton(ByVal Dialog As Form, ByVal Caption As String) As Button
+        For Each Box As Control In Dialog.Controls
+            If TypeOf Box Is Button AndAlso Box.Text.Replace("&", "") = Caption Then Return CType(Box, Button)
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Presses the button captioned Caption on the next modal window that has one, such as a
+    ''' message box's Yes.
+    ''' </summary>
+    Sub PressOnNextDialog(ByVal Caption As String)
+        WhenDialogOpens(Function(Dialog) FindButton(Dialog, Caption) IsNot Nothing, Sub(Dialog) FindButton(Dialog, Caption).PerformClick())
     End Sub
 
     ''' <summary>
@@ -73,9 +111,7 @@ Module TestSupport
                              For Each Box As Control In Dialog.Controls
                                  If TypeOf Box Is ComboBox AndAlso CType(Box, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then Box.Text = FileNames
                              Next
-                             For Each Box As Control In Dialog.Controls
-                                 If TypeOf Box Is Button AndAlso Box.Text = "Open" Then CType(Box, Button).PerformClick()
-                             Next
+                             FindButton(Dialog, "Open").PerformClick()
                          End Sub)
     End Sub
 

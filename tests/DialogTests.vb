@@ -1,0 +1,175 @@
+Imports PririTro
+
+Public Class DialogTests
+
+    <Fact>
+    Public Sub SavedOptionsReachTheDiagramAndOptionsOpensAgain()
+        Dim Main As frmMain = FreshMainForm()
+        ClickFret(Main, 2, 3)
+        AnswerNextDialog(Sub(Dialog)
+                             Dim Options As frmOptions = CType(Dialog, frmOptions)
+                             Options.cboDiagramType.SelectedIndex = 1
+                             Options.cboStrings.SelectedIndex = 3
+                             PressOnNextDialog("OK")
+                             Options.cmdExit.PerformClick()
+                         End Sub)
+        Main.cmdOptions.PerformClick()
+        Assert.False(Main.CurrentChord.IsChord)
+        Assert.Equal(7, Main.CurrentChord.Strings)
+        Assert.Equal("E,A,D,G,B,E,A,", Main.CurrentChord.GetTuningString)
+        Assert.True(Main.CurrentChord.GetFret(2, 3))
+        Assert.Equal("Scale Mode", Main.tlChord.Text)
+        Assert.Equal("Manual String Text", Main.tlNotes.Text)
+        AnswerNextDialog(Sub(Dialog) CType(Dialog, frmOptions).cmdExit.PerformClick())
+        Main.OptionsToolStripMenuItem.PerformClick()
+        Assert.Equal(7, Main.CurrentChord.Strings)
+    End Sub
+
+    <Fact>
+    Public Sub TuningIsSavedListedRestoredDeletedAndChangesTheNotes()
+        Dim Main As frmMain = FreshMainForm()
+        Dim Listed, Restored, AfterDelete As String
+        Listed = "" : Restored = "" : AfterDelete = ""
+        AnswerNextDialog(Sub(Dialog)
+                             Dim Tuning As frmTuning = CType(Dialog, frmTuning)
+                             Dim Names = Function() String.Join(",", Tuning.lstTuning.Items.Cast(Of ListViewItem).Select(Function(Item) Item.Text))
+                             ' String 1 goes down to D and the tuning is saved under a new name.
+                             MouseDownOn(Tuning.lblString1, MouseButtons.Left, 5, 5)
+                             Tuning.trkNotes.Value = 6
+                             GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tuning.trkNotes, New Object() {EventArgs.Empty})
+                             Tuning.txtTuningName.Text = "Low D"
+                             ClickOn(Tuning.picDrag)
+                             Listed = Names()
+                             ' Back to E by hand, then the saved tuning is restored from the list.
+                             Tuning.lblString1.Text = "E"
+                             MouseDownOn(Tuning.lstTuning, MouseButtons.Left, 5, 5)
+                             Tuning.lstTuning.Items.Cast(Of ListViewItem).First(Function(Item) Item.Text = "Low D").Selected = True
+                             ClickOn(Tuning.picDrag)
+                             Restored = Tuning.lblString1.Text
+                             PressOnNextDialog("Yes")
+                             Tuning.cmdRemove.PerformClick()
+                             AfterDelete = Names()
+                             PressOnNextDialog("Yes")
+                             Tuning.cmdExit.PerformClick()
+                         End Sub)
+        Main.cmdTuning.PerformClick()
+        Assert.Contains("Low D", Listed.Split(","c))
+        Assert.Equal("D", Restored)
+        Assert.DoesNotContain("Low D", AfterDelete.Split(","c))
+        Assert.Contains("Drop D", AfterDelete.Split(","c))
+        Assert.Equal("Low D Tuning: D A D G B E", Main.cmdTuning.Text)
+        Assert.Equal("Chord Tuning in use: D A D G B E", Main.lblCurrentTuning.Text)
+        ClickFret(Main, 1, 0)
+        Assert.Equal("D", Main.CurrentChord.StringNote(1))
+    End Sub
+
+    <Fact>
+    Public Sub EditedShorthandNamesTheChartAlsoAfterARestartUntilDefaultsAreRestored()
+        Dim Main As frmMain = FreshMainForm()
+        PririTro.My.Forms.frmChordDef = Nothing
+        For Each Position As Integer() In New Integer()() {New Integer() {2, 3}, New Integer() {3, 2}, New Integer() {4, 0}, New Integer() {5, 1}}
+            ClickFret(Main, Position(0), Position(1))
+        Next
+        AnswerNextDialog(Sub(Dialog)
+                             Dim Editor As frmChordDef = CType(Dialog, frmChordDef)
+                             ' The chart's chord, CM, is selected as "Major".
+                             Editor.txtShorthand.Text = "maj"
+                             Editor.cmdSave.PerformClick()
+                             Editor.cmdSaveChanges.PerformClick()
+                         End Sub)
+        Main.ChordDefinitionEditorToolStripMenuItem.PerformClick()
+        Assert.Equal("Cmaj", Main.CurrentChord.UserChordName)
+
+        PririTro.My.Forms.frmMain = Nothing
+        Main = PririTro.My.Forms.frmMain
+        Main.Show()
+        For Each Position As Integer() In New Integer()() {New Integer() {2, 3}, New Integer() {3, 2}, New Integer() {4, 0}, New Integer() {5, 1}}
+            ClickFret(Main, Position(0), Position(1))
+        Next
+        Assert.Equal("Cmaj", Main.CurrentChord.UserChordName)
+
+        AnswerNextDialog(Sub(Dialog)
+                             Dim Editor As frmChordDef = CType(Dialog, frmChordDef)
+                             PressOnNextDialog("Yes")
+                             PressOnNextDialog("OK")
+                             Editor.cmdRestoreAll.PerformClick()
+                             Editor.cmdSaveChanges.PerformClick()
+                         End Sub)
+        Main.ChordDefinitionEditorToolStripMenuItem.PerformClick()
+        Assert.Equal("CM", Main.CurrentChord.UserChordName)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateCheckAnswersFromTheServersVersion()
+        Dim Main As frmMain = FreshMainForm()
+        Dim Site As String = NewTempFolder()
+        Dim Probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Probe.Start()
+        Dim Port As Integer = CType(Probe.LocalEndpoint, Net.IPEndPoint).Port
+        Probe.Stop()
+        Dim Server As Diagnostics.Process = Diagnostics.Process.Start("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "UpdateServer.exe") & """ """ & Site & """ " & Port)
+        Try
+            Threading.Thread.Sleep(1000)
+            Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & Port)
+            Dim Answers As New List(Of String)
+            Dim Running As String = FileVersionInfo.GetVersionInfo(GetType(frmMain).Assembly.Location).ProductVersion
+            For Each Served As String In New String() {Running, "9.9.9"}
+                IO.File.WriteAllText(IO.Path.Combine(Site, "app.dat"), "<PririTro>" & Served & "</PririTro>")
+                AnswerNextDialog(Sub(Dialog)
+                                     Dim Update As frmUpdate = CType(Dialog, frmUpdate)
+                                     Do While Update.txtQC2.Text = "-Reading-"
+                                         Application.DoEvents()
+                                     Loop
+                                     Answers.Add(Update.txtQC2.Text & ": " & Update.txtInfo.Text)
+                                     Update.cmdClose.PerformClick()
+                                 End Sub)
+                Main.CheckForUpdatesToolStripMenuItem.PerformClick()
+            Next
+            Assert.StartsWith(Running & ": You are running the most current version", Answers(0))
+            Assert.StartsWith("9.9.9: There is a new version of IxneNo available!", Answers(1))
+        Finally
+            Environment.SetEnvironmentVariable("http_proxy", Nothing)
+            Server.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UserGuideBesideTheProgramOpensAndAMissingOneIsReported()
+        Dim Main As frmMain = FreshMainForm()
+        Dim Reported As String = Nothing
+        Dim Report As Action(Of Form) = Sub(Dialog)
+                                            Reported = Dialog.Text
+                                            Dialog.Close()
+                                        End Sub
+        AnswerNextDialog(Report)
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        Main.UsingIxneNoToolStripMenuItem.PerformClick()
+        StopWaiting()
+        Assert.Null(Reported)
+        AnswerNextDialog(Report)
+        Environment.CurrentDirectory = NewTempFolder()
+        Main.UsingIxneNoToolStripMenuItem.PerformClick()
+        Assert.Equal("Unable to open Help File", Reported)
+    End Sub
+
+    <Fact>
+    Public Sub UpgradeMeShowsTheFreeEditionsAboutBox()
+        Dim Main As frmMain = FreshMainForm()
+        Dim Shown As String = ""
+        AnswerNextDialog(Sub(Dialog)
+                             Dim About As frmAboutFree = CType(Dialog, frmAboutFree)
+                             Shown = About.lblVersion.Text & " / " & About.lblEdition.Text
+                             About.cmdOK.PerformClick()
+                         End Sub)
+        Main.AboutToolStripMenuItem.PerformClick()
+        Assert.Equal("Version " & GetType(frmMain).Assembly.GetName.Version.ToString(3) & " / This is the free edition of IxneNo.", Shown)
+    End Sub
+
+    <Fact>
+    Public Sub ExitClosesTheMainWindow()
+        Dim Main As frmMain = FreshMainForm()
+        Main.ExitToolStripMenuItem.PerformClick()
+        Assert.True(Main.IsDisposed)
+    End Sub
+
+End Class
