@@ -435,9 +435,9 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub ChordFromSettings(ByVal KeepMarks As Boolean)
         Dim sName, fName As String
-        ' StringCt and FretCt hold combo indexes: 0 is four strings and five frets.
         If My.Settings.Sharps = 0 Then sName = "#" Else sName = "+"
         If My.Settings.Flats = 0 Then fName = "b" Else fName = "-"
+        ' StringCt and FretCt hold combo indexes: 0 is four strings and five frets.
         If KeepMarks Then
             CurrentChord.Reconfigure(My.Settings.SelectSharp, sName, fName, My.Settings.StringCt + 4, My.Settings.CurrentTuning, My.Settings.DiagramType = 0, My.Settings.FretCt + 5)
         Else
