@@ -109,7 +109,16 @@ Public Class DialogTests
         Probe.Stop()
         Dim Server As Diagnostics.Process = Diagnostics.Process.Start("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "UpdateServer.exe") & """ """ & Site & """ " & Port)
         Try
-            Threading.Thread.Sleep(1000)
+            ' Waits until the server answers on its port.
+            For Attempt As Integer = 1 To 50
+                Try
+                    Using Connection As New Net.Sockets.TcpClient("127.0.0.1", Port)
+                    End Using
+                    Exit For
+                Catch ex As Net.Sockets.SocketException
+                    Threading.Thread.Sleep(200)
+                End Try
+            Next
             Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & Port)
             Dim Answers As New List(Of String)
             Dim Running As String = FileVersionInfo.GetVersionInfo(GetType(frmMain).Assembly.Location).ProductVersion

@@ -26,7 +26,10 @@ Module UpdateServer
     ''' </summary>
     Sub Serve(ByVal Connection As IO.Stream, ByVal Folder As String)
         Dim Reader As New IO.StreamReader(Connection)
-        Dim RequestLine() As String = Split(Reader.ReadLine() & "", " ")
+        Dim Line As String = Reader.ReadLine()
+        ' A client that closes without asking gets no answer.
+        If Line Is Nothing Then Return
+        Dim RequestLine() As String = Split(Line, " ")
         Do While Reader.ReadLine() <> ""
             ' The headers are not needed.
         Loop
