@@ -126,7 +126,8 @@ Public Class DialogTests
                 IO.File.WriteAllText(IO.Path.Combine(Site, "app.dat"), "<PririTro>" & Served & "</PririTro>")
                 AnswerNextDialog(Sub(Dialog)
                                      Dim Update As frmUpdate = CType(Dialog, frmUpdate)
-                                     Do While Update.txtQC2.Text = "-Reading-"
+                                     Dim Waited As Stopwatch = Stopwatch.StartNew()
+                                     Do While Update.txtQC2.Text = "-Reading-" And Waited.ElapsedMilliseconds < 10000
                                          Application.DoEvents()
                                      Loop
                                      Answers.Add(Update.txtQC2.Text & ": " & Update.txtInfo.Text)
