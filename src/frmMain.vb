@@ -802,6 +802,7 @@ Partial Public Class frmMain
         ChordFromSettings(True)
         CurrentChord.SessionCalcChord = My.Settings.CalculateChord
         CurrentChord.SessionShowNotes = My.Settings.ShowNotes
+        ShowTuning()
         ShowChord(Me.picChart, CurrentChord)
     End Sub
 

@@ -17,6 +17,7 @@ Public Class DialogTests
         Assert.False(Main.CurrentChord.IsChord)
         Assert.Equal(7, Main.CurrentChord.Strings)
         Assert.Equal("E,A,D,G,B,E,A,", Main.CurrentChord.GetTuningString)
+        Assert.Equal("Default 7 Tuning: E A D G B E A", Main.cmdTuning.Text)
         Assert.True(Main.CurrentChord.GetFret(2, 3))
         Assert.Equal("Scale Mode", Main.tlChord.Text)
         Assert.Equal("Manual String Text", Main.tlNotes.Text)
@@ -121,6 +122,7 @@ Public Class DialogTests
             Next
             Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & Port)
             Dim Answers As New List(Of String)
+            Dim LinkFailure As Exception = Nothing
             Dim Running As String = FileVersionInfo.GetVersionInfo(GetType(frmMain).Assembly.Location).ProductVersion
             For Each Served As String In New String() {Running, "9.9.9"}
                 IO.File.WriteAllText(IO.Path.Combine(Site, "app.dat"), "<PririTro>" & Served & "</PririTro>")
@@ -131,11 +133,18 @@ Public Class DialogTests
                                          Application.DoEvents()
                                      Loop
                                      Answers.Add(Update.txtQC2.Text & ": " & Update.txtInfo.Text)
+                                     ' The support link goes to the desktop's opener and the dialog stays.
+                                     Try
+                                         GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Update.LinkLabel1, New Object() {New LinkLabelLinkClickedEventArgs(Update.LinkLabel1.Links(0))})
+                                     Catch ex As Reflection.TargetInvocationException
+                                         LinkFailure = ex.InnerException
+                                     End Try
                                      Update.cmdClose.PerformClick()
                                  End Sub)
                 Main.CheckForUpdatesToolStripMenuItem.PerformClick()
             Next
             Assert.StartsWith(Running & ": You are running the most current version", Answers(0))
+            Assert.Null(LinkFailure)
             Assert.StartsWith("9.9.9: There is a new version of IxneNo available!", Answers(1))
         Finally
             Environment.SetEnvironmentVariable("http_proxy", Nothing)
