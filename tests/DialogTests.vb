@@ -8,6 +8,11 @@ Public Class DialogTests
         ClickFret(Main, 2, 3)
         AnswerNextDialog(Sub(Dialog)
                              Dim Options As frmOptions = CType(Dialog, frmOptions)
+                             ' As a user would, wait until the font list has loaded.
+                             Dim Waited As Stopwatch = Stopwatch.StartNew()
+                             Do While Not Options.cboFonts.Enabled And Waited.ElapsedMilliseconds < 10000
+                                 Application.DoEvents()
+                             Loop
                              Options.cboDiagramType.SelectedIndex = 1
                              Options.cboStrings.SelectedIndex = 3
                              PressOnNextDialog("OK")
