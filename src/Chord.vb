@@ -657,7 +657,8 @@ Public Class Chord
                     Do While foundfret > 12
                         foundfret = foundfret - 12
                     Loop
-                    If InStr(GAN, NoteNames(foundfret)) = 0 Then
+                    ' Whole entries are compared, so "B" is still added after "Bb,".
+                    If InStr("," & GAN, "," & NoteNames(foundfret) & ",") = 0 Then
                         GAN = GAN & NoteNames(foundfret) & ","
                     End If
                 End If

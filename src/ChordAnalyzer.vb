@@ -525,7 +525,7 @@ Public Class ChordAnalyzer
         IntervalNames(27) = "7sus4"
         IntervalScale(28) = "100010010101"
         IntervalNames(28) = "maj13"
-        IntervalScale(29) = "100010100000"
+        IntervalScale(29) = "100010100001"
         IntervalNames(29) = "maj7b5"
         IntervalScale(30) = "100101010000"
         IntervalNames(30) = "madd4"

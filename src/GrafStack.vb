@@ -47,8 +47,8 @@ Public Class GrafStack
         '   then add it.
 
         mTemp = Left(Decoration, Decoration.Length - 1)
-        ' True means an identical entry was found and removed, so the toggle ends here. For
-        ' FreeText, only identical text counts as a match.
+        ' True means an identical entry was found and removed, or a FreeText took the new text,
+        ' so the toggle ends here. For FreeText, only identical text is removed.
         If DeleteDecoration(Decoration, DecorationText) = False Then
             ' First, delete any of the integer modification of this name.
             mDummy = DeleteDecoration(mTemp & "1")
@@ -135,6 +135,7 @@ Public Class GrafStack
     Private Function DeleteDecoration(ByVal Decoration As String, Optional ByVal DecorationText As String = "") As Boolean
 
         Dim mFound As Boolean
+        Dim mTextChanged As Boolean = False
         mFound = False
 
         If mIndex > 0 Then
@@ -152,7 +153,7 @@ Public Class GrafStack
 
                     If DecName(mIDX) = Decoration Then
                         ' FreeText with different text is not removed. Its text is replaced
-                        ' instead and the function reports no deletion.
+                        ' instead, which is reported as a change.
                         If Decoration = "FreeText" Then
 
                             ' We will only delete FreeText if the text is the same.
@@ -165,6 +166,7 @@ Public Class GrafStack
                                 '   then exchange the text.
 
                                 DecText(mIDX) = DecorationText
+                                mTextChanged = True
                             End If
                         Else
                             mFound = True
@@ -193,7 +195,7 @@ Public Class GrafStack
             End If
         End If
 
-        Return mFound
+        Return mFound Or mTextChanged
 
     End Function
 

@@ -218,7 +218,7 @@ Partial Public Class frmMain
         If InStr(Decoration, "DS3", CompareMethod.Text) > 0 Then
             ' Draw Small Diamond Outline (dotted)
             myPen.DashStyle = Drawing2D.DashStyle.Dot
-            I = CInt(FretSpacing * 0.68)
+            I = CInt(FretSpacing * 0.6)
             DiamondPoint1 = New Point(LStringPX, VertPX - I \ 2)
             DiamondPoint2 = New Point(LStringPX + I \ 2, VertPX)
             DiamondPoint3 = New Point(LStringPX, VertPX + I \ 2)
@@ -365,6 +365,7 @@ Partial Public Class frmMain
             strFormat.LineAlignment = StringAlignment.Center
             ' The "X" is painted with myBrush, the same colour as the fills, which use myBrush2.
             myChart.DrawString("X", myFont, myBrush, LStringPX, VertPX, strFormat)
+            myFont.Dispose()
         End If
 
 
@@ -379,7 +380,9 @@ Partial Public Class frmMain
             ' The text is pushed down by 8 percent of the font's line height, for example 1.6 px
             ' when Height is 20. Its centre therefore sits a little below VertPX.
             myChart.DrawString(ThisNoteName, myFont, myBrush, LStringPX, VertPX + (myFont.Height * 0.08), strFormat)
+            myFont.Dispose()
         End If
+        myPen.Dispose() : myBrush.Dispose() : myBrush2.Dispose() : strFormat.Dispose()
 
     End Sub
 
@@ -631,7 +634,8 @@ Partial Public Class frmMain
                 g.DrawString(ThisChord(FreeTextY), Fname, B1, nc, bo, tStyle)
             End If
         Next
-        g.Dispose()
+        g.Dispose() : codebrush.Dispose() : B1.Dispose() : tStyle.Dispose() : rightaligned.Dispose()
+        CName.Dispose() : Fname.Dispose() : Nfont.Dispose() : blackpen.Dispose()
 
         ' Setting the image again repaints the box.
         PicBox.Image = PicBox.Image
@@ -912,11 +916,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub cmdColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdColor.Click
-        ColorDialog1.ShowDialog()
+        ' Cancelling the dialog keeps the decoration's colour.
+        If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         cmdColor.BackColor = ColorDialog1.Color
         CurrDecorationColor = ColorDialog1.Color
-        ' Stored per decoration as ARGB hex, e.g. opaque red gives "FFFF0000". Cancelling the
-        ' dialog leaves its last colour, which is still applied and saved.
+        ' Stored per decoration as ARGB hex, e.g. opaque red gives "FFFF0000".
         SaveSetting("PririTro", "Decorations", CurrDecorationName, Hex(CurrDecorationColor.ToArgb))
     End Sub
 

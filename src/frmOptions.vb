@@ -91,13 +91,13 @@ Public Class frmOptions
         cboFrets.SelectedIndex = My.Settings.FretCt
         cboSharp.SelectedIndex = My.Settings.Sharps
         cboFlat.SelectedIndex = My.Settings.Flats
+        ' Setting this fires SetChordOptions, which sets the chord name and notes choices for the
+        ' diagram type, so the saved choices are loaded after it.
+        cboDiagramType.SelectedIndex = My.Settings.DiagramType
         If My.Settings.CalculateChord = True Then cboChordName.SelectedIndex = 0 Else cboChordName.SelectedIndex = 1
         If My.Settings.ShowNotes = True Then cboChordNotes.SelectedIndex = 0 Else cboChordNotes.SelectedIndex = 1
         optSelectSharp.Checked = My.Settings.SelectSharp
         optSelectFlat.Checked = Not (optSelectSharp.Checked)
-        ' Setting this fires SetChordOptions, which overwrites the chord name and notes choices
-        ' loaded just above. Scale forces both to No and Chord forces both to Yes.
-        cboDiagramType.SelectedIndex = My.Settings.DiagramType
         txtCustomWidth.Text = My.Settings.ClipWidth.ToString
         cmdColor.BackColor = My.Settings.RootColor
         cboFretLegend.SelectedIndex = My.Settings.FretLegend
@@ -288,10 +288,8 @@ Public Class frmOptions
 
     Private Sub cmdColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdColor.Click
 
-        ' The dialog result is not checked. On Cancel the button takes whatever colour the dialog
-        ' already held.
-        ColorDialog1.ShowDialog()
-        cmdColor.BackColor = ColorDialog1.Color
+        ' On Cancel the button keeps its colour.
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then cmdColor.BackColor = ColorDialog1.Color
         ShowChord(picChart, My.Forms.frmMain.OptionsChord)
         Exit Sub
 
@@ -504,6 +502,7 @@ Public Class frmOptions
                 Case 0 : g.DrawCurve(blackpen, curvepoints, 1)
                 Case 1 : g.DrawLine(blackpen, BarreLeft, rootcolor, BarreRight, rootcolor)
             End Select
+            blackpen.Dispose()
         End If
         If ThisChord.HasBarre2 = True Then
             rootcolor = t + (H1 * ThisChord.BarreFret(2)) - H1 / 2
@@ -520,6 +519,7 @@ Public Class frmOptions
                 Case 0 : g.DrawCurve(blackpen, curvepoints, 1)
                 Case 1 : g.DrawLine(blackpen, BarreLeft, rootcolor, BarreRight, rootcolor)
             End Select
+            blackpen.Dispose()
         End If
 
         FreeTextY = 0
@@ -538,6 +538,8 @@ Public Class frmOptions
                 g.DrawString(ThisChord(FreeTextY), Fname, B1, nc, bo, tStyle)
             End If
         Next
+        g.Dispose() : codebrush.Dispose() : B1.Dispose() : tStyle.Dispose() : rightaligned.Dispose()
+        CName.Dispose() : Fname.Dispose() : Nfont.Dispose()
 
         ' The same bitmap is redrawn and reassigned on every call. It is created in Load and
         ' disposed in FormClosing.

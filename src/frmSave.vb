@@ -131,18 +131,19 @@ Public Class frmSave
                         Case 1
                             w = 50
                         Case 2
-                            w = (CInt(txtCustomWidth.Text))
+                            w = (CInt(Val(txtCustomWidth.Text)))
                     End Select
                     frmMain.SaveGraphic(frmMain.SavedChord(i), filename, w)
                 End If
             Next
         End If
+        If NoSaveText <> "" Then result = MsgBox(NoSaveText, vbExclamation Or vbOKOnly, "Files Not Saved")
 
         My.Settings.SavePath = txtSaveFolder.Text
         My.Settings.SaveGraphicFormat = cboGraphicFormat.SelectedIndex
         My.Settings.SaveGraphicSize = cboGraphicSize.SelectedIndex
         ' The custom width is stored whatever size is chosen, so it comes back on the next load.
-        My.Settings.SaveUserW = CInt(txtCustomWidth.Text)
+        My.Settings.SaveUserW = CInt(Val(txtCustomWidth.Text))
         Me.Close()
     End Sub
 
@@ -199,7 +200,6 @@ Public Class frmSave
     ''' <param name="sender">Standard (not used)</param>
     ''' <param name="e">Standard (not used)</param>
     Private Sub cmdBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowse.Click
-        FBDialog.ShowDialog()
-        txtSaveFolder.Text = FBDialog.SelectedPath.ToString
+        If FBDialog.ShowDialog() = DialogResult.OK Then txtSaveFolder.Text = FBDialog.SelectedPath.ToString
     End Sub
 End Class

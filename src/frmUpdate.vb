@@ -39,10 +39,19 @@ Public Class frmUpdate
         tmrTest.Enabled = False
 
         req = New WebClient
-        s = req.OpenRead(AppURL)
-        sr = New StreamReader(s)
-        lines = ""
-        lines = sr.ReadToEnd()
+        Try
+            s = req.OpenRead(AppURL)
+            sr = New StreamReader(s)
+            lines = ""
+            lines = sr.ReadToEnd()
+        Catch ex As Exception
+            ' Offline, or the server did not answer: say so instead of waiting on.
+            If s IsNot Nothing Then s.Close()
+            req.Dispose()
+            txtQC2.Text = "-Unavailable-"
+            txtInfo.Text = "Unable to contact www.songtools.example to check for updates. Please try again later."
+            Exit Sub
+        End Try
 
         txtQC1.Text = Application.ProductVersion.ToString
         txtQC2.Text = GetXML("PririTro", lines)

@@ -6,14 +6,19 @@ Public Class DialogTests
     Public Sub SavedOptionsReachTheDiagramAndOptionsOpensAgain()
         Dim Main As frmMain = FreshMainForm()
         ClickFret(Main, 2, 3)
+        ' As a user would, wait until the font list has loaded.
+        Dim WaitForFonts = Sub(Options As frmOptions)
+                               Dim Waited As Stopwatch = Stopwatch.StartNew()
+                               Do While Not Options.cboFonts.Enabled And Waited.ElapsedMilliseconds < 10000
+                                   Application.DoEvents()
+                               Loop
+                           End Sub
         AnswerNextDialog(Sub(Dialog)
                              Dim Options As frmOptions = CType(Dialog, frmOptions)
-                             ' As a user would, wait until the font list has loaded.
-                             Dim Waited As Stopwatch = Stopwatch.StartNew()
-                             Do While Not Options.cboFonts.Enabled And Waited.ElapsedMilliseconds < 10000
-                                 Application.DoEvents()
-                             Loop
+                             WaitForFonts(Options)
                              Options.cboDiagramType.SelectedIndex = 1
+                             ' Chord names stay calculated in the scale diagram.
+                             Options.cboChordName.SelectedIndex = 0
                              Options.cboStrings.SelectedIndex = 3
                              PressOnNextDialog("OK")
                              Options.cmdExit.PerformClick()
@@ -29,6 +34,17 @@ Public Class DialogTests
         AnswerNextDialog(Sub(Dialog) CType(Dialog, frmOptions).cmdExit.PerformClick())
         Main.OptionsToolStripMenuItem.PerformClick()
         Assert.Equal(7, Main.CurrentChord.Strings)
+        ' As after a restart, the dialog is made anew and shows the saved choices.
+        PririTro.My.Forms.frmOptions = Nothing
+        Dim ChordNameShown As Integer = -1
+        AnswerNextDialog(Sub(Dialog)
+                             WaitForFonts(CType(Dialog, frmOptions))
+                             ChordNameShown = CType(Dialog, frmOptions).cboChordName.SelectedIndex
+                             CType(Dialog, frmOptions).cmdExit.PerformClick()
+                         End Sub)
+        Main.OptionsToolStripMenuItem.PerformClick()
+        Assert.Equal(0, ChordNameShown)
+        Assert.True(PririTro.My.Settings.CalculateChord)
     End Sub
 
     <Fact>
@@ -129,8 +145,9 @@ Public Class DialogTests
             Dim Answers As New List(Of String)
             Dim LinkFailure As Exception = Nothing
             Dim Running As String = FileVersionInfo.GetVersionInfo(GetType(frmMain).Assembly.Location).ProductVersion
-            For Each Served As String In New String() {Running, "9.9.9"}
-                IO.File.WriteAllText(IO.Path.Combine(Site, "app.dat"), "<PririTro>" & Served & "</PririTro>")
+            For Each Served As String In New String() {Running, "9.9.9", Nothing}
+                ' With no app.dat the server answers 404, and the check fails as it does offline.
+                If Served Is Nothing Then IO.File.Delete(IO.Path.Combine(Site, "app.dat")) Else IO.File.WriteAllText(IO.Path.Combine(Site, "app.dat"), "<PririTro>" & Served & "</PririTro>")
                 AnswerNextDialog(Sub(Dialog)
                                      Dim Update As frmUpdate = CType(Dialog, frmUpdate)
                                      Dim Waited As Stopwatch = Stopwatch.StartNew()
@@ -151,6 +168,7 @@ Public Class DialogTests
             Assert.StartsWith(Running & ": You are running the most current version", Answers(0))
             Assert.Null(LinkFailure)
             Assert.StartsWith("9.9.9: There is a new version of IxneNo available!", Answers(1))
+            Assert.Equal("-Unavailable-: Unable to contact www.songtools.example to check for updates. Please try again later.", Answers(2))
         Finally
             Environment.SetEnvironmentVariable("http_proxy", Nothing)
             Server.Kill()

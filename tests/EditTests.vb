@@ -76,9 +76,8 @@ Public Class EditTests
     Public Sub ChosenDecorationAndItsColourAreRememberedAndDrawn()
         Dim Main As frmMain = FreshMainForm()
         ClickOn(Main.picSL2)
-        ' The dialog is cancelled; its last colour still applies and is stored for SL2.
         Main.ColorDialog1.Color = Color.Red
-        AnswerNextDialog(Sub(Dialog) Dialog.Close())
+        PressOnNextDialog("OK")
         Main.cmdColor.PerformClick()
         ClickOn(Main.picCL1)
         Assert.Equal(Color.Black.ToArgb, Main.cmdColor.BackColor.ToArgb)
@@ -102,14 +101,18 @@ Public Class EditTests
         Next
         ClickOn(Main.picFreeText)
         Main.cmdClear.PerformClick()
-        AnswerNextDialog(Sub(Dialog)
-                             For Each Box As Control In Dialog.Controls
-                                 If TypeOf Box Is TextBox Then Box.Text = "p1"
-                             Next
-                             CType(Dialog.AcceptButton, Button).PerformClick()
-                         End Sub)
-        ClickFret(Main, 1, 1)
-        Assert.Equal("p1", Main.CurrentChord.GetStackText(1, 1, 1))
+        For Each Typed As String In New String() {"p1", "p2"}
+            AnswerNextDialog(Sub(Dialog)
+                                 For Each Box As Control In Dialog.Controls
+                                     If TypeOf Box Is TextBox Then Box.Text = Typed
+                                 Next
+                                 CType(Dialog.AcceptButton, Button).PerformClick()
+                             End Sub)
+            ClickFret(Main, 1, 1)
+            ' Other text on the same spot replaces the first.
+            Assert.Equal("FreeText", Main.CurrentChord.GetFretStack(1, 1))
+            Assert.Equal(Typed, Main.CurrentChord.GetStackText(1, 1, 1))
+        Next
     End Sub
 
     <Fact>

@@ -97,6 +97,29 @@ Public Class FavoritesTests
             Assert.Equal(88, Saved.Width)
         End Using
         Assert.Equal(Folder, PririTro.My.Settings.SavePath)
+
+        ' A custom width typed with its unit, and a chord file that cannot be written, which is reported.
+        Dim Second As String = NewTempFolder()
+        IO.Directory.CreateDirectory(IO.Path.Combine(Second, "A.qc3"))
+        Dim Reported As String = Nothing
+        AnswerNextDialog(Sub(Dialog)
+                             Dim SaveDialog As frmSave = CType(Dialog, frmSave)
+                             SaveDialog.txtSaveFolder.Text = Second
+                             SaveDialog.chkSaveQC3.Checked = True
+                             SaveDialog.chkSaveGraphic.Checked = True
+                             SaveDialog.cboGraphicSize.SelectedIndex = 2
+                             SaveDialog.txtCustomWidth.Text = "60px"
+                             AnswerNextDialog(Sub(Box)
+                                                  Reported = Box.Text
+                                                  Box.Close()
+                                              End Sub)
+                             SaveDialog.cmdExit.PerformClick()
+                         End Sub)
+        Main.cmdSave.PerformClick()
+        Assert.Equal("Files Not Saved", Reported)
+        Using Saved As Image = Image.FromFile(IO.Path.Combine(Second, "CM.png"))
+            Assert.Equal(60, Saved.Width)
+        End Using
     End Sub
 
     <Fact>
