@@ -19,6 +19,25 @@ Public Class ChartTests
     End Sub
 
     <Fact>
+    Public Sub SettingsNeverChangedComeBackAfterTheyAreSaved()
+        ' As on the first start: no saved settings, and the program saves them on exit.
+        For Each Saved As String In IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", IO.SearchOption.AllDirectories)
+            If Saved.Contains("PririTro.Tests") Then IO.File.Delete(Saved)
+        Next
+        PririTro.My.Settings.Reload()
+        Dim Main As frmMain = Nothing
+        For Start As Integer = 1 To 2
+            PririTro.My.Forms.frmMain = Nothing
+            Main = PririTro.My.Forms.frmMain
+            Main.Show()
+            PririTro.My.Settings.Save()
+            PririTro.My.Settings.Reload()
+        Next
+        Assert.Equal("Default Tuning: E A D G B E", Main.cmdTuning.Text)
+        Assert.Equal("E", Main.CurrentChord.CalculateNote(1, 0))
+    End Sub
+
+    <Fact>
     Public Sub SaveGraphicWritesAPngOfTheRequestedWidth()
         Dim Main As frmMain = FreshMainForm()
         Dim FileName As String = IO.Path.Combine(NewTempFolder(), "chart.png")
