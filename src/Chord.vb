@@ -170,7 +170,7 @@ Public Class Chord
     End Function
     Public Sub Import(ByVal Encoded As String)
         Dim tempstring, ReadStringName, ReadStringColor, ReadStringText As String
-        Dim ReadReadStringColor As Color
+        Dim ReadDecorationColor As Color
         Dim ReadStackDepth As Integer
         Dim ReadFretArray As String
 
@@ -208,9 +208,9 @@ Public Class Chord
                         ReadStringColor = GetXML("fretstackcolor" & i.ToString & j.ToString & k.ToString, Encoded)
                         ' Reads the stored color as hexadecimal ARGB, so GetColorString must write
                         ' hex digits.
-                        ReadReadStringColor = Color.FromArgb(CInt(Val("&H" & ReadStringColor)))
+                        ReadDecorationColor = Color.FromArgb(CInt(Val("&H" & ReadStringColor)))
                         ReadStringText = GetXML("fretstacktext" & i.ToString & j.ToString & k.ToString, Encoded)
-                        FretStack(i, j).Push(ReadStringName, ReadReadStringColor, ReadStringText)
+                        FretStack(i, j).Push(ReadStringName, ReadDecorationColor, ReadStringText)
                     Next
                 End If
             Next
@@ -430,13 +430,12 @@ Public Class Chord
     Public Sub SetTuning(ByVal TuningString As String)
         Dim curstr As Integer
         Dim curnote As String
-        Dim startpos, nextpos, stringlength As Integer
+        Dim startpos, nextpos As Integer
 
         ThisTuningString = TuningString
         curstr = 0
         startpos = 1
         nextpos = InStr(startpos, TuningString, ",")
-        stringlength = Len(TuningString)
         Do While nextpos > 0
             curnote = Mid(TuningString, startpos, nextpos - startpos)
             curstr = curstr + 1
@@ -522,11 +521,9 @@ Public Class Chord
     ''' is always False in scale mode or when no root is known.
     ''' </summary>
     Public Function IsRootString(ByVal StringNo As Integer) As Boolean
-        Dim CaseNum As Integer
-        CaseNum = StringNo
         If ArrayIsChord And _
         (Not RootNote = "") And _
-        (StringNote(CaseNum) = RootNote) Then
+        (StringNote(StringNo) = RootNote) Then
             Return True
         Else
             Return False
@@ -616,7 +613,7 @@ Public Class Chord
     ''' Same note formula as StringNote but for any given fret. A negative fret gives "".
     ''' </summary>
     Public Function CalculateNote(ByVal StringNo As Integer, ByVal FretNo As Integer) As String
-        Dim thisfret, notefret, thistuning As Integer
+        Dim notefret, thistuning As Integer
 
         notefret = FretNo
         thistuning = Tuning(StringNo)
@@ -640,10 +637,10 @@ Public Class Chord
     ''' </summary>
     Public Function GetAllNotes() As String
         Dim stringnum, fretnum, foundfret, thistuning As Integer
-        Dim GAN As String
+        Dim AllNotes As String
 
         foundfret = -1
-        GAN = ""
+        AllNotes = ""
         For stringnum = 1 To StringCt
             thistuning = Tuning(stringnum)
             For fretnum = 10 To 0 Step -1
@@ -658,13 +655,13 @@ Public Class Chord
                         foundfret = foundfret - 12
                     Loop
                     ' Whole entries are compared, so "B" is still added after "Bb,".
-                    If InStr("," & GAN, "," & NoteNames(foundfret) & ",") = 0 Then
-                        GAN = GAN & NoteNames(foundfret) & ","
+                    If InStr("," & AllNotes, "," & NoteNames(foundfret) & ",") = 0 Then
+                        AllNotes = AllNotes & NoteNames(foundfret) & ","
                     End If
                 End If
             Next
         Next
-        Return GAN
+        Return AllNotes
     End Function
     Public Sub New()
         Dim i, j As Integer

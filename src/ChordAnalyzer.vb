@@ -422,10 +422,9 @@ Public Class ChordAnalyzer
         'since this class is NOT a form the access to the global object is prohibited
         'loads from the XML settings with frmMain if they are not empty
         ' otherwise keeps the chord names defaults from this object
-        Dim x As Integer, AllChords As String
+        Dim AllChords As String
         Dim PreviousPartition As Integer
         Dim CRLFLocation As Integer
-        Dim NoteCount As Integer
         Dim MyChord As String
         Dim NewChordName As Integer
 
@@ -433,14 +432,12 @@ Public Class ChordAnalyzer
 
         PreviousPartition = 0
         CRLFLocation = 0
-        NoteCount = 0
         NewChordName = 1
         MyChord = ""
 
         ' Empty text leaves the names from SetDefaultChords in place.
         If AllChords <> "" Then
             'load names first
-            NoteCount = Len(AllChords)
             PreviousPartition = -1 'starts at first letter B 0=A, -1=CRLF
             CRLFLocation = InStr(PreviousPartition + 2, AllChords, vbCrLf)
 

@@ -13,7 +13,7 @@ Public Class GrafStack
 
     ' ´´´´ Public Methods ´´´´
 
-    Public ReadOnly Property Count() As Object
+    Public ReadOnly Property Count() As Integer
         Get
             ' This is the number of entries, so valid indexes for the getters run from 1 to
             ' this value.
@@ -40,20 +40,19 @@ Public Class GrafStack
     ''' </summary>
     Public Sub Push(ByVal Decoration As String, ByVal DecorationColor As Color, ByVal DecorationText As String)
 
-        Dim mDummy As Boolean
-        Dim mTemp As String
+        Dim mPrefix As String
 
         ' If Decoration is already listed, then delete it.  If it isn't listed,
         '   then add it.
 
-        mTemp = Left(Decoration, Decoration.Length - 1)
+        mPrefix = Left(Decoration, Decoration.Length - 1)
         ' True means an identical entry was found and removed, or a FreeText took the new text,
         ' so the toggle ends here. For FreeText, only identical text is removed.
         If DeleteDecoration(Decoration, DecorationText) = False Then
             ' First, delete any of the integer modification of this name.
-            mDummy = DeleteDecoration(mTemp & "1")
-            mDummy = DeleteDecoration(mTemp & "2")
-            mDummy = DeleteDecoration(mTemp & "3")
+            DeleteDecoration(mPrefix & "1")
+            DeleteDecoration(mPrefix & "2")
+            DeleteDecoration(mPrefix & "3")
             mIndex = mIndex + 1
             ' ReDim Preserve also works when Clear was never called and the arrays are still
             ' unallocated.
