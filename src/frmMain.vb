@@ -499,9 +499,9 @@ Partial Public Class frmMain
         Dim fs As Integer
         Dim nut As Integer
         Dim nut2 As Integer
-        Dim spc4 As Integer
-        Dim rootcolor As Integer
-        Dim FreeTextY As Long
+        Dim NoteX As Integer
+        Dim NoteY As Integer
+        Dim StringNo As Long
         Dim NumberSize As Integer
         Dim BarreLeft As Integer
         Dim BarreRight As Integer
@@ -582,19 +582,19 @@ Partial Public Class frmMain
         For c As Long = 1 To ThisChord.Strings
             For d As Long = 1 To ThisChord.Frets
                 If ThisChord.GetFret(c, d) Then
-                    rootcolor = t + (H1 * d) - H1 / 2
-                    spc4 = b + (spc * (c - 1))
+                    NoteY = t + (H1 * d) - H1 / 2
+                    NoteX = b + (spc * (c - 1))
                     Dim FingerText As String
-                    Dim FingerColor As String
+                    Dim FingerDecoration As String
                     Dim Rootstring As Boolean = ThisChord.IsRootString(c)
                     For i = 1 To ThisChord.GetStackDepth(CInt(c), CInt(d))
-                        FingerColor = ThisChord.GetStackName(CInt(c), CInt(d), i)
+                        FingerDecoration = ThisChord.GetStackName(CInt(c), CInt(d), i)
                         FingerText = ThisChord.GetStackText(CInt(c), CInt(d), i)
                         If (FingerText = "") Then FingerText = ThisChord.CalculateNote(c, d)
-                        If Rootstring And Not (KeepColor Or (FingerColor = "FreeText")) Then
-                            DrawDecoration(g, codebrush.Color, spc4, rootcolor, H1, FingerColor, FingerText)
+                        If Rootstring And Not (KeepColor Or (FingerDecoration = "FreeText")) Then
+                            DrawDecoration(g, codebrush.Color, NoteX, NoteY, H1, FingerDecoration, FingerText)
                         Else
-                            DrawDecoration(g, ThisChord.GetStackColor(CInt(c), CInt(d), i), spc4, rootcolor, H1, FingerColor, FingerText)
+                            DrawDecoration(g, ThisChord.GetStackColor(CInt(c), CInt(d), i), NoteX, NoteY, H1, FingerDecoration, FingerText)
                         End If
                     Next
                 End If
@@ -606,32 +606,32 @@ Partial Public Class frmMain
         blackpen.Width = 2
         For BarreNo As Integer = 1 To 2
             If (BarreNo = 1 And ThisChord.HasBarre1) Or (BarreNo = 2 And ThisChord.HasBarre2) Then
-                rootcolor = t + (H1 * ThisChord.BarreFret(BarreNo)) - H1 / 2
+                NoteY = t + (H1 * ThisChord.BarreFret(BarreNo)) - H1 / 2
                 BarreLeft = b + (spc * (ThisChord.BarreLeft(BarreNo) - 1))
                 BarreRight = b + (spc * (ThisChord.BarreRight(BarreNo) - 1))
                 Dim curvepoints(2) As Point
-                curvepoints(0) = New Point(BarreLeft, rootcolor)
-                curvepoints(1) = New Point(CInt(BarreLeft + (BarreRight - BarreLeft) / 2), CInt(rootcolor - H1 / 4))
-                curvepoints(2) = New Point(BarreRight, rootcolor)
+                curvepoints(0) = New Point(BarreLeft, NoteY)
+                curvepoints(1) = New Point(CInt(BarreLeft + (BarreRight - BarreLeft) / 2), CInt(NoteY - H1 / 4))
+                curvepoints(2) = New Point(BarreRight, NoteY)
                 Select Case My.Settings.BarreStyle
                     Case 0 : g.DrawCurve(blackpen, curvepoints, 1)
-                    Case 1 : g.DrawLine(blackpen, BarreLeft, rootcolor, BarreRight, rootcolor)
+                    Case 1 : g.DrawLine(blackpen, BarreLeft, NoteY, BarreRight, NoteY)
                 End Select
             End If
         Next
 
-        FreeTextY = 0
+        StringNo = 0
         For nc As Long = b To r Step spc
-            FreeTextY = FreeTextY + 1
-            If ThisChord.IsRootString(FreeTextY) Then
-                g.DrawString(ThisChord.NutText(FreeTextY), Fname, codebrush, nc, t - Fname.Height * 0.9, tStyle)
+            StringNo = StringNo + 1
+            If ThisChord.IsRootString(StringNo) Then
+                g.DrawString(ThisChord.NutText(StringNo), Fname, codebrush, nc, t - Fname.Height * 0.9, tStyle)
             Else
-                g.DrawString(ThisChord.NutText(FreeTextY), Fname, B1, nc, t - Fname.Height * 0.9, tStyle)
+                g.DrawString(ThisChord.NutText(StringNo), Fname, B1, nc, t - Fname.Height * 0.9, tStyle)
             End If
             If (ThisChord.SessionShowNotes = True) Then
-                g.DrawString(ThisChord.StringNote(FreeTextY), Fname, B1, nc, bo, tStyle)
+                g.DrawString(ThisChord.StringNote(StringNo), Fname, B1, nc, bo, tStyle)
             Else
-                g.DrawString(ThisChord(FreeTextY), Fname, B1, nc, bo, tStyle)
+                g.DrawString(ThisChord(StringNo), Fname, B1, nc, bo, tStyle)
             End If
         Next
         g.Dispose() : codebrush.Dispose() : B1.Dispose() : tStyle.Dispose() : rightaligned.Dispose()

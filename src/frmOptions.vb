@@ -311,9 +311,9 @@ Public Class frmOptions
     ''' A Scale diagram turns off the chord name and notes, and a Chord diagram turns them on.
     ''' </summary>
     Private Sub SetChordOptions()
-        Dim CustomName As Boolean
-        If cboDiagramType.SelectedIndex = 1 Then CustomName = False Else CustomName = True
-        If CustomName = False Then
+        Dim ChordDiagram As Boolean
+        If cboDiagramType.SelectedIndex = 1 Then ChordDiagram = False Else ChordDiagram = True
+        If ChordDiagram = False Then
             cboChordName.SelectedIndex = 1
             cboChordNotes.SelectedIndex = 1
 
@@ -347,11 +347,10 @@ Public Class frmOptions
         Dim nut2 As Integer
         Dim H1 As Integer
         Dim spc As Integer
-        Dim spc4 As Integer
-        Dim rootcolor As Integer
-        Dim FreeTextY As Long
+        Dim NoteX As Integer
+        Dim NoteY As Integer
+        Dim StringNo As Long
         Dim NumberSize As Integer
-        Dim BarreY As Integer
         Dim BarreLeft As Integer
         Dim BarreRight As Integer
 
@@ -440,29 +439,28 @@ Public Class frmOptions
             Next
         End If
 
-        Dim CustomName As Boolean = False
-        ' Here CustomName is True when the root colour button is black. Root strings then keep
+        Dim KeepColor As Boolean = False
+        ' KeepColor is True when the root colour button is black. Root strings then keep
         ' their stack colour like any other string.
-        If codebrush.Color = Color.Black Then CustomName = True Else CustomName = False
+        If codebrush.Color = Color.Black Then KeepColor = True Else KeepColor = False
 
         For c As Long = 1 To ThisChord.Strings
             For d As Long = 1 To ThisChord.Frets
                 If ThisChord.GetFret(c, d) Then
-                    ' rootcolor is the centre of fret d. With t=33, H1=19 and d=2: 33+38-9.5=61.5,
+                    ' NoteY is the centre of fret d. With t=33, H1=19 and d=2: 33+38-9.5=61.5,
                     ' stored as 62.
-                    rootcolor = t + (H1 * d) - H1 / 2
-                    spc4 = b + (spc * (c - 1))
-                    Dim dotsize As Integer = CInt(H1 * 0.8)
+                    NoteY = t + (H1 * d) - H1 / 2
+                    NoteX = b + (spc * (c - 1))
                     Dim FingerText As String = ""
                     Dim TempColor As Color
                     Dim FingerDepth As Integer
                     Dim Rootstring As Boolean = False
-                    Dim FingerColor As String
+                    Dim FingerDecoration As String
 
                     FingerDepth = ThisChord.GetStackDepth(CInt(c), CInt(d))
                     Rootstring = ThisChord.IsRootString(c)
                     For i = 1 To FingerDepth
-                        FingerColor = ThisChord.GetStackName(CInt(c), CInt(d), i)
+                        FingerDecoration = ThisChord.GetStackName(CInt(c), CInt(d), i)
                         TempColor = ThisChord.GetStackColor(CInt(c), CInt(d), i)
                         FingerText = ThisChord.GetStackText(CInt(c), CInt(d), i)
                         ' An empty stack text falls back to the note computed for that string and
@@ -471,13 +469,13 @@ Public Class frmOptions
 
                         If Rootstring Then
                             ' FreeText decorations keep their own colour even on a root string.
-                            If (CustomName = True) Or (FingerColor = "FreeText") Then
-                                frmMain.DrawDecoration(g, TempColor, spc4, rootcolor, H1, FingerColor, FingerText)
+                            If (KeepColor = True) Or (FingerDecoration = "FreeText") Then
+                                frmMain.DrawDecoration(g, TempColor, NoteX, NoteY, H1, FingerDecoration, FingerText)
                             Else
-                                frmMain.DrawDecoration(g, codebrush.Color, spc4, rootcolor, H1, FingerColor, FingerText)
+                                frmMain.DrawDecoration(g, codebrush.Color, NoteX, NoteY, H1, FingerDecoration, FingerText)
                             End If
                         Else
-                            frmMain.DrawDecoration(g, TempColor, spc4, rootcolor, H1, FingerColor, FingerText)
+                            frmMain.DrawDecoration(g, TempColor, NoteX, NoteY, H1, FingerDecoration, FingerText)
                         End If
 
                     Next
@@ -487,55 +485,55 @@ Public Class frmOptions
 
         'Place the Barres
         If ThisChord.HasBarre1 = True Then
-            rootcolor = t + (H1 * ThisChord.BarreFret(1)) - H1 / 2
+            NoteY = t + (H1 * ThisChord.BarreFret(1)) - H1 / 2
             BarreLeft = b + (spc * (ThisChord.BarreLeft(1) - 1))
             BarreRight = b + (spc * (ThisChord.BarreRight(1) - 1))
             Dim curvepoints(2) As Point
-            curvepoints(0) = New Point(BarreLeft, rootcolor)
+            curvepoints(0) = New Point(BarreLeft, NoteY)
             ' The middle point sits H1/4 above the fret centre to make the arc. Barres are drawn
             ' after the dots, so they lie on top.
-            curvepoints(1) = New Point(CInt(BarreLeft + (BarreRight - BarreLeft) / 2), CInt(rootcolor - H1 / 4))
-            curvepoints(2) = New Point(BarreRight, rootcolor)
+            curvepoints(1) = New Point(CInt(BarreLeft + (BarreRight - BarreLeft) / 2), CInt(NoteY - H1 / 4))
+            curvepoints(2) = New Point(BarreRight, NoteY)
             Dim blackpen = New Pen(Color.Black)
             blackpen.Width = 2
             Select Case cboBarre.SelectedIndex
                 Case 0 : g.DrawCurve(blackpen, curvepoints, 1)
-                Case 1 : g.DrawLine(blackpen, BarreLeft, rootcolor, BarreRight, rootcolor)
+                Case 1 : g.DrawLine(blackpen, BarreLeft, NoteY, BarreRight, NoteY)
             End Select
             blackpen.Dispose()
         End If
         If ThisChord.HasBarre2 = True Then
-            rootcolor = t + (H1 * ThisChord.BarreFret(2)) - H1 / 2
+            NoteY = t + (H1 * ThisChord.BarreFret(2)) - H1 / 2
             BarreLeft = b + (spc * (ThisChord.BarreLeft(2) - 1))
             BarreRight = b + (spc * (ThisChord.BarreRight(2) - 1))
             Dim curvepoints(2) As Point
-            curvepoints(0) = New Point(BarreLeft, rootcolor)
-            curvepoints(1) = New Point(CInt(BarreLeft + (BarreRight - BarreLeft) / 2), CInt(rootcolor - H1 / 4))
-            curvepoints(2) = New Point(BarreRight, rootcolor)
+            curvepoints(0) = New Point(BarreLeft, NoteY)
+            curvepoints(1) = New Point(CInt(BarreLeft + (BarreRight - BarreLeft) / 2), CInt(NoteY - H1 / 4))
+            curvepoints(2) = New Point(BarreRight, NoteY)
 
             Dim blackpen = New Pen(Color.Black)
             blackpen.Width = 2
             Select Case cboBarre.SelectedIndex
                 Case 0 : g.DrawCurve(blackpen, curvepoints, 1)
-                Case 1 : g.DrawLine(blackpen, BarreLeft, rootcolor, BarreRight, rootcolor)
+                Case 1 : g.DrawLine(blackpen, BarreLeft, NoteY, BarreRight, NoteY)
             End Select
             blackpen.Dispose()
         End If
 
-        FreeTextY = 0
-        ' FreeTextY counts strings from 1 as nc steps across them. Nut text sits just above the
+        StringNo = 0
+        ' StringNo counts strings from 1 as nc steps across them. Nut text sits just above the
         ' top line, and root strings use the root colour.
         For nc As Long = b To r Step spc
-            FreeTextY = FreeTextY + 1
-            If ThisChord.IsRootString(FreeTextY) Then
-                g.DrawString(ThisChord.NutText(FreeTextY), Fname, codebrush, nc, t - Fname.Height * 0.9, tStyle)
+            StringNo = StringNo + 1
+            If ThisChord.IsRootString(StringNo) Then
+                g.DrawString(ThisChord.NutText(StringNo), Fname, codebrush, nc, t - Fname.Height * 0.9, tStyle)
             Else
-                g.DrawString(ThisChord.NutText(FreeTextY), Fname, B1, nc, t - Fname.Height * 0.9, tStyle)
+                g.DrawString(ThisChord.NutText(StringNo), Fname, B1, nc, t - Fname.Height * 0.9, tStyle)
             End If
             If (ThisChord.SessionShowNotes = True) Then
-                g.DrawString(ThisChord.StringNote(FreeTextY), Fname, B1, nc, bo, tStyle)
+                g.DrawString(ThisChord.StringNote(StringNo), Fname, B1, nc, bo, tStyle)
             Else
-                g.DrawString(ThisChord(FreeTextY), Fname, B1, nc, bo, tStyle)
+                g.DrawString(ThisChord(StringNo), Fname, B1, nc, bo, tStyle)
             End If
         Next
         g.Dispose() : codebrush.Dispose() : B1.Dispose() : tStyle.Dispose() : rightaligned.Dispose()
