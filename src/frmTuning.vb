@@ -61,25 +61,23 @@ Public Class frmTuning
 
     Private Sub DecodeCurrentTuning(ByVal myTuning As String, ByVal myTuningName As String)
         Dim StartPos As Integer
-        Dim MaxLen As Integer
-        Dim TuningLen As Integer
+        Dim CommaPos As Integer
         Dim StringVal As String
         Dim AddRemove As Integer = 0
         Dim Response As MsgBoxResult
         Dim StringCount As Integer = 0
         StartPos = 1
-        MaxLen = InStr(StartPos, myTuning, ",")
-        TuningLen = Len(myTuning)
+        CommaPos = InStr(StartPos, myTuning, ",")
         ' Only values followed by a comma are read, so the stored format must end with a trailing
         ' comma, as in "E,A,D,G,B,E,". Text after the last comma is dropped.
-        While (MaxLen > 0)
-            ' MaxLen holds the position of the next comma, not a length. For "E,A," the first pass
+        While (CommaPos > 0)
+            ' CommaPos holds the position of the next comma. For "E,A," the first pass
             ' reads Mid(1, 1) = "E", then StartPos becomes 3 and the next comma at 4 gives "A".
-            StringVal = Mid$(myTuning, StartPos, MaxLen - StartPos)
+            StringVal = Mid$(myTuning, StartPos, CommaPos - StartPos)
             StringCount = StringCount + 1
             lblStringArray(StringCount).Text = StringVal
-            StartPos = MaxLen + 1
-            MaxLen = InStr(StartPos, myTuning, ",")
+            StartPos = CommaPos + 1
+            CommaPos = InStr(StartPos, myTuning, ",")
         End While
         ' The displayed string count comes from the StringCt setting, which stores the count minus
         ' 4 (0 to 3 means 4 to 7 strings), not from the decoded tuning.
@@ -260,7 +258,7 @@ Public Class frmTuning
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         Dim Cstring As String = ""
-        Dim Response As Integer
+        Dim Response As MsgBoxResult
         ' This builds the same format the saved tunings use: commas between notes plus a trailing
         ' comma (for example "E,A,D,G,"), so it compares equal to CurrentTuning when nothing
         ' changed.
@@ -276,8 +274,7 @@ Public Class frmTuning
         Cstring = Cstring & ","
         If Cstring <> My.Settings.CurrentTuning Or txtTuningName.Text <> My.Settings.TuningName Then
             Response = MsgBox("You have made changes to the current tuning. Click 'Yes' to save your changes and use this tuning, or 'No' to ignore your changes and leave the tuning as it was.", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Apply changes to tuning?")
-            ' 6 is MsgBoxResult.Yes.
-            If Response = 6 Then
+            If Response = MsgBoxResult.Yes Then
                 My.Settings.CurrentTuning = Cstring
                 My.Settings.TuningName = txtTuningName.Text
                 ' The count is stored back in the minus-4 form that DecodeCurrentTuning expects.

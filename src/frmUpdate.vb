@@ -42,7 +42,6 @@ Public Class frmUpdate
         Try
             s = req.OpenRead(AppURL)
             sr = New StreamReader(s)
-            lines = ""
             lines = sr.ReadToEnd()
         Catch ex As Exception
             ' Offline, or the server did not answer: say so instead of waiting on.

@@ -7,13 +7,12 @@ Public Class frmUserName
 
 
     Private Sub frmUserName_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim chordname As String
+        Dim NoteName As String
         Dim AllNotes As String
         Dim SaveRoot As String
-        Dim tt As Integer
-        Dim usestartrow As Integer
-        Dim startrow As Integer
-        Dim a_root As Integer
+        Dim StartPos As Integer
+        Dim CommaPos As Integer
+        Dim RootIndex As Integer
 
         Me.Top = frmMain.Top + frmMain.picChart.Top
         Me.Left = frmMain.Left + frmMain.picChart.Left
@@ -35,11 +34,10 @@ Public Class frmUserName
             End If
             chkAuto.Checked = frmMain.CurrentChord.SessionCalcChord
 
-            usestartrow = 0
-            startrow = 0
-            tt = 0
-            chordname = ""
-            a_root = -1
+            StartPos = 0
+            CommaPos = 0
+            NoteName = ""
+            RootIndex = -1
 
             AllNotes = frmMain.CurrentChord.GetAllNotes
             SaveRoot = frmMain.CurrentChord.CurrentRootNote
@@ -51,28 +49,27 @@ Public Class frmUserName
 
                 'get each of the cords from the string and
                 'place them in a drop-down box
-                usestartrow = 1
-                startrow = InStr(usestartrow, AllNotes, ",")
-                tt = Len(AllNotes)
+                StartPos = 1
+                CommaPos = InStr(StartPos, AllNotes, ",")
 
                 ' AllNotes is read as comma-terminated entries: "C,E,G," adds C, E and G, and text
                 ' after the last comma is not added.
-                Do While startrow > 0
-                    chordname = Mid(AllNotes, usestartrow, startrow - usestartrow)
-                    cboRoot.Items.Add(chordname)
+                Do While CommaPos > 0
+                    NoteName = Mid(AllNotes, StartPos, CommaPos - StartPos)
+                    cboRoot.Items.Add(NoteName)
 
-                    If SaveRoot = chordname Then
-                        a_root = cboRoot.Items.Count - 1
+                    If SaveRoot = NoteName Then
+                        RootIndex = cboRoot.Items.Count - 1
                     End If
 
-                    usestartrow = startrow + 1
-                    startrow = InStr(usestartrow, AllNotes, ",")
+                    StartPos = CommaPos + 1
+                    CommaPos = InStr(StartPos, AllNotes, ",")
                 Loop
 
                 ' If the saved root is not among the notes, nothing is selected and cmdDone leaves
                 ' CurrentRootNote as it was.
-                If a_root <> -1 Then
-                    cboRoot.SelectedIndex = a_root
+                If RootIndex <> -1 Then
+                    cboRoot.SelectedIndex = RootIndex
                 End If
             Else
                 ' The placeholder is shown with the list disabled, so cmdDone never stores it as
