@@ -488,8 +488,8 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Draws ThisChord into PicBox.Image with the saved options, on the grid frmOptions.ShowChord
-    ''' uses for its preview: the same fixed fractions of the picture size.
+    ''' Draws ThisChord into PicBox.Image with the saved options, on the grid ChartGrid gives, which
+    ''' frmOptions.ShowChord uses for its preview too.
     ''' </summary>
     Public Sub ShowChord(ByRef PicBox As PictureBox, ByRef ThisChord As Chord)
 
@@ -673,7 +673,7 @@ Partial Public Class frmMain
     ''' The diagram's grid on a picture of PicSize: first and last string b and r, string spacing
     ''' spc, top line t, fret height H1 and last fret line bo.
     ''' </summary>
-    Private Sub ChartGrid(ByVal PicSize As Size, ByVal ThisChord As Chord, ByRef b As Integer, ByRef r As Integer, ByRef t As Integer, ByRef bo As Integer, ByRef spc As Integer, ByRef H1 As Integer)
+    Friend Sub ChartGrid(ByVal PicSize As Size, ByVal ThisChord As Chord, ByRef b As Integer, ByRef r As Integer, ByRef t As Integer, ByRef bo As Integer, ByRef spc As Integer, ByRef H1 As Integer)
         b = CInt(PicSize.Width * 0.19318181818181818)
         r = CInt(PicSize.Width * 0.875)
         t = CInt(PicSize.Height * 0.20408163265306122)

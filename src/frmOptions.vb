@@ -334,19 +334,10 @@ Public Class frmOptions
 
         Dim tStyle As StringFormat
         Dim rightaligned As StringFormat
-        'These are all Scaled Values. No need to recalculate a lot.
-        'Get the default values
-        Dim w As Integer = PicBox.Size.Width
-        Dim h As Integer = PicBox.Size.Height
-        Dim b As Integer = CInt(w * 0.19318181818181818)         'The Default Values
-        Dim r As Integer = CInt(w * 0.875)
-        Dim t As Integer = CInt(h * 0.20408163265306122)
-        Dim bo As Integer = CInt(h * 0.81632653061224492)
+        Dim b, r, t, bo, spc, H1 As Integer
         Dim fs As Integer
         Dim nut As Integer
         Dim nut2 As Integer
-        Dim H1 As Integer
-        Dim spc As Integer
         Dim NoteX As Integer
         Dim NoteY As Integer
         Dim StringNo As Long
@@ -368,15 +359,10 @@ Public Class frmOptions
             Case 4 : g.TextRenderingHint = Drawing.Text.TextRenderingHint.SingleBitPerPixelGridFit
         End Select
 
-        ' Strings must not be 1 and Frets must not be 0, or these divide by zero. Spacing is
-        ' truncated and r and bo are pulled back onto the grid, so the Step loops below end
-        ' exactly on the last string and fret line. For example, with the 150x160 preview, 6
-        ' strings and 5 frets: b=29, r=131, spc=Fix(102/5)=20, and r becomes 129; t=33, bo=131,
-        ' H1=Fix(98/5)=19, and bo becomes 128.
-        spc = Fix((r - b) / (ThisChord.Strings - 1))   'this is the Unscaled Spacing values
-        r = b + (spc * (ThisChord.Strings - 1))
-        H1 = Fix((bo - t) / (ThisChord.Frets))
-        bo = t + (H1 * (ThisChord.Frets))
+        ' The main window's grid, so the preview matches the diagram. Strings must not be 1 and
+        ' Frets must not be 0, or it divides by zero. For example, with the 150x160 preview, 6
+        ' strings and 5 frets: b=29, spc=20, r=129; t=33, H1=19, bo=128.
+        frmMain.ChartGrid(PicBox.Size, ThisChord, b, r, t, bo, spc, H1)
 
         'Scale Font Sizes
         fs = Int(H1 * 0.7)
